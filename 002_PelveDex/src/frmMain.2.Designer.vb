@@ -1,0 +1,55 @@
+Partial Class frmMain
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Friend WithEvents obSwiss As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents obAustria As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents cbEntryUnderline As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
+    Friend WithEvents cbEntryItalic As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
+    Friend WithEvents cbEntryBold As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
+    Friend WithEvents cbHeading As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cbKWs As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cbMonatKurz As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cmsThemeColors As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents dbtnColorTheme As ComponentFactory.Krypton.Toolkit.KryptonDropButton
+    Friend WithEvents cmsTCDummy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents picThemeColor6 As System.Windows.Forms.PictureBox
+    Friend WithEvents picThemeColor5 As System.Windows.Forms.PictureBox
+    Friend WithEvents picThemeColor4 As System.Windows.Forms.PictureBox
+    Friend WithEvents picThemeColor3 As System.Windows.Forms.PictureBox
+    Friend WithEvents picThemeColor2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picThemeColor1 As System.Windows.Forms.PictureBox
+    Friend WithEvents clBundesland As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents lblBundesland As ComponentFactory.Krypton.Toolkit.KryptonWrapLabel
+    Friend WithEvents lblOrientationTXT As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents clBaseFont As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents lblBaseFont As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents lblBaseFontCell As System.Windows.Forms.Label
+    Friend WithEvents lblColorTheme As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents obVertical As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents obHorizontal As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents regSubs As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pgSubMain As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pgSubInsertTab As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pgSubHeading As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents KryptonLabel3 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents pgSubSpecialDays As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents frHeadingSample As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents grpOrientation As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents lstInsertSheets As ComponentFactory.Krypton.Toolkit.KryptonListBox
+    Friend WithEvents frTabColorSample As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents pgSubRedLetterDays As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pgSubHolidays As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents KryptonLabel2 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cbSa As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cbMo As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cbSo As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cbDi As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cbFr As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cbDo As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cbMi As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cbDatesInCells As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents lblHolidaysCell As System.Windows.Forms.Label
+    Friend WithEvents KryptonLabel4 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents btnChooseHolidaysBackcolor As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents lblSoCell As System.Windows.Forms.Label
+End Class

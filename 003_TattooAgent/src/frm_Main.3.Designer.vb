@@ -1,0 +1,54 @@
+Partial Class frm_Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckBox09 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox08 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox07 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox06 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox05 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox04 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox03 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox02 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox01 As System.Windows.Forms.CheckBox
+    Friend WithEvents lilbl_AGB As System.Windows.Forms.LinkLabel
+    Friend WithEvents dtp_Geburtstag As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lbl_Geburtstag As System.Windows.Forms.Label
+    Friend WithEvents cmd_Speichern As sevSoft.sevButton
+    Friend WithEvents cmd_Laden As sevSoft.sevButton
+    Friend WithEvents dtp_Datum As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lbl_Anfage As System.Windows.Forms.Label
+    Friend WithEvents cmd_Neu As sevSoft.sevButton
+    Friend WithEvents cmd_Info As sevSoft.sevButton
+    Friend WithEvents cmd_Lizenz As sevSoft.sevButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmd_Gutscheine As sevSoft.sevButton
+    Friend WithEvents cbo_Gutschein As System.Windows.Forms.ComboBox
+    Friend WithEvents txt_Gutschein As System.Windows.Forms.TextBox
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape13 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape12 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape11 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape10 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape9 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape8 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape7 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape6 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape14 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents cmd_Config As sevSoft.sevButton
+    Friend WithEvents cmd_Kalender As sevSoft.sevButton
+    Friend WithEvents cmd_Fernwartung As sevSoft.sevButton
+    Friend WithEvents cmd_Hilfe As sevSoft.sevButton
+    Friend WithEvents cmd_Dokumentation As sevSoft.sevButton
+    Friend WithEvents cmd_Beenden As sevSoft.sevButton
+    Friend WithEvents cmd_Update As sevSoft.sevButton
+    Friend WithEvents cmd_Check_Mail As sevSoft.sevButton
+    Friend WithEvents cmd_Alter As sevSoft.sevButton
+    Friend WithEvents cmd_Datum As sevSoft.sevButton
+    Friend WithEvents lbl_Frage_03 As System.Windows.Forms.Label
+    Friend WithEvents cmd_PLZ As sevSoft.sevButton
+End Class
