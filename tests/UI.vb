@@ -1,46 +1,75 @@
-Imports System.Reflection
+Imports System.IO
 Imports System.Threading
 
 <Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Runs a test's body on a thread of its own, as the program's UI thread, so that each test
-''' gets fresh default form instances, and answers the modal dialogs the code opens there.
+''' Runs a test's body on the program's UI thread, with that thread's dialogs answered by a
+''' Host.Dialogs, and helps with what the parts under test need around it.
 ''' </summary>
-Friend Class UI
+Friend Module UI
 
-    ''' <summary>The texts of the dialogs that were answered, in order.</summary>
-    Public ReadOnly Seen As New List(Of String)
-    ''' <summary>How each next dialog is answered; OK when the queue is empty.</summary>
-    Public ReadOnly Answers As New Queue(Of DialogResult)
-    Private WithEvents tmrDialogs As Windows.Forms.Timer
+    ''' <summary>The folder the parts under test run from (their My.Application.Info.DirectoryPath).</summary>
+    Public ReadOnly ProgramFolder As String = Path.GetDirectoryName(GetType(UI).Assembly.Location)
 
-    Public Shared Function Run(body As Action(Of UI)) As UI
-        Dim ui As New UI
+    Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
+    Private UiThread As Thread
+
+    ''' <summary>
+    ''' Runs the body on the one UI thread of the test run (Mono posts the completion of
+    ''' asynchronous work to the first thread that used WinForms), then closes every form and
+    ''' drops the parts' default form instances so that the next test starts afresh.
+    ''' </summary>
+    Public Function Run(body As Action(Of Host.Dialogs)) As Host.Dialogs
+        If UiThread Is Nothing Then
+            UiThread = New Thread(Sub()
+                                      For Each item In Work.GetConsumingEnumerable()
+                                          item()
+                                      Next
+                                  End Sub) With {.IsBackground = True}
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                                Work.CompleteAdding()
+                                                                UiThread.Join(5000)
+                                                            End Sub
+        End If
+        Dim dialogs As Host.Dialogs = Nothing
         Dim failure As Exception = Nothing
-        Dim t As New Thread(Sub()
-                                Try
-                                    ui.tmrDialogs = New Windows.Forms.Timer With {.Interval = 50}
-                                    ui.tmrDialogs.Start()
-                                    body(ui)
-                                Catch ex As Exception
-                                    failure = ex
-                                Finally
-                                    ui.tmrDialogs.Stop()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        f.Dispose()
-                                    Next
-                                End Try
-                            End Sub)
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        If Not t.Join(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("The UI thread did not end.")
+        Dim finished As New ManualResetEventSlim
+        Work.Add(Sub()
+                     Try
+                         dialogs = New Host.Dialogs
+                         body(dialogs)
+                     Catch ex As Exception
+                         failure = ex
+                     Finally
+                         dialogs.Stop()
+                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                             f.Dispose()
+                         Next
+                         ResetDefaultForms()
+                         finished.Set()
+                     End Try
+                 End Sub)
+        If Not finished.Wait(TimeSpan.FromSeconds(90)) Then Throw New TimeoutException("The UI thread did not end.")
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-        Return ui
+        Return dialogs
     End Function
 
-    ''' <summary>Lets the thread's message loop run until the condition holds (or times out).</summary>
-    Public Shared Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 15)
+    Private Sub ResetDefaultForms()
+        For Each asm In AppDomain.CurrentDomain.GetAssemblies()
+            Dim project = asm.GetTypes().FirstOrDefault(Function(t) t.FullName.EndsWith(".My.MyProject"))
+            Dim forms = project?.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.GetValue(Nothing)
+            If forms Is Nothing Then Continue For
+            For Each p In forms.GetType().GetProperties().Where(Function(x) GetType(Form).IsAssignableFrom(x.PropertyType))
+                p.SetValue(forms, Nothing)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Lets the thread's message loop run until the condition holds (or time is up).</summary>
+    Public Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 20)
         Dim until = Date.Now.AddSeconds(seconds)
         Do Until condition() OrElse Date.Now > until
             Application.DoEvents()
@@ -48,14 +77,31 @@ Friend Class UI
         Loop
     End Sub
 
-    Private Sub tmrDialogs_Tick(sender As Object, e As EventArgs) Handles tmrDialogs.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse f.Tag Is Me Then Continue For
-            f.Tag = Me
-            Dim textField = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Seen.Add(If(textField IsNot Nothing, CStr(textField.GetValue(f)), f.Text))
-            f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
-        Next
+    ''' <summary>Raises a control's Click as a user's click does, also for a hidden control.</summary>
+    Public Sub Click(control As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
-End Class
+    ''' <summary>
+    ''' Runs "Host.exe part args" in the given program folder (which the caller has filled) and
+    ''' returns the host's output once it ends.
+    ''' </summary>
+    Public Function RunHost(folder As String, part As String, args As String, Optional answers As String = "") As String
+        Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(folder, "Host.exe") & """ """ & part & """ " & args) With {
+            .WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
+        psi.EnvironmentVariables("HOST_ANSWERS") = answers
+        Using p = Process.Start(psi)
+            Dim output = p.StandardOutput.ReadToEndAsync()
+            If Not p.WaitForExit(60000) Then p.Kill() : Throw New TimeoutException(part & " did not end.")
+            Return output.Result
+        End Using
+    End Function
+
+    ''' <summary>A new empty folder under the system's temp folder.</summary>
+    Public Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "ta-test-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+End Module

@@ -63,7 +63,7 @@ Public Class frm_Main
         httpClient = New WebClient
 
 
-        Dim strURL As String = "https://www.obviro.example/Support/TA10.zip"
+        Dim strURL As String = My.Settings.Update_URL
 
         Dim excp As Exception
 
@@ -93,7 +93,7 @@ Public Class frm_Main
         httpClient = New WebClient
 
 
-        Dim strURL As String = "https://www.obviro.example/Support/TA10.zip"
+        Dim strURL As String = My.Settings.Update_URL
 
         Dim excp As Exception
 

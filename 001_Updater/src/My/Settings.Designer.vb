@@ -35,6 +35,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.obviro.example/Support/TA10.zip")>  _
+        Public ReadOnly Property Update_URL() As String
+            Get
+                Return CType(Me("Update_URL"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
