@@ -12,6 +12,23 @@ Friend Module UI
     ''' <summary>The folder the parts under test run from (their My.Application.Info.DirectoryPath).</summary>
     Public ReadOnly ProgramFolder As String = Path.GetDirectoryName(GetType(UI).Assembly.Location)
 
+    ''' <summary>The user data folder of the test run (the licence stand-in keeps its trial data there).</summary>
+    Public ReadOnly UserDataFolder As String = NewFolder()
+
+    Sub New()
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", UserDataFolder)
+    End Sub
+
+    ''' <summary>Starts the Tattoo Agent's trial afresh, or as installed on the given day.</summary>
+    Public Sub ResetTrial(Optional installedOn As Date? = Nothing)
+        Dim folder = Path.Combine(UserDataFolder, "sevLock")
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        If installedOn.HasValue Then
+            Directory.CreateDirectory(folder)
+            File.WriteAllText(Path.Combine(folder, "Tattoo Agent.dat"), "InstallDate=" & installedOn.Value.ToString("o"))
+        End If
+    End Sub
+
     Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
     Private UiThread As Thread
 
@@ -95,6 +112,20 @@ Friend Module UI
             If Not p.WaitForExit(60000) Then p.Kill() : Throw New TimeoutException(part & " did not end.")
             Return output.Result
         End Using
+    End Function
+
+    ''' <summary>
+    ''' A new program folder with the parts, stand-ins and data files of the test folder, and
+    ''' Host.exe with the given part's configuration.
+    ''' </summary>
+    Public Function NewProgramFolder(part As String) As String
+        Dim folder = NewFolder()
+        For Each f In Directory.GetFiles(ProgramFolder)
+            Dim name = Path.GetFileName(f)
+            If Not name.StartsWith("xunit") AndAlso Not name.StartsWith("Tests.") AndAlso Not name.EndsWith(".pdb") Then File.Copy(f, Path.Combine(folder, name))
+        Next
+        File.Copy(Path.Combine(ProgramFolder, part & ".config"), Path.Combine(folder, "Host.exe.config"), True)
+        Return folder
     End Function
 
     ''' <summary>A new empty folder under the system's temp folder.</summary>

@@ -22,7 +22,7 @@ Public Class UpdaterTests
             Dim port = New Sockets.TcpListener(IPAddress.Loopback, 0)
             port.Start() : Dim number = CType(port.LocalEndpoint, IPEndPoint).Port : port.Stop()
             Url = "http://127.0.0.1:" & number & "/TA10.zip"
-            server = Process.Start(New ProcessStartInfo("python3", "-m http.server --bind 127.0.0.1 " & number) With {.WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardError = True})
+            server = Process.Start(New ProcessStartInfo("python3", "-m http.server --bind 127.0.0.1 " & number) With {.WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
             UI.WaitFor(Function()
                            Try
                                Using c As New Sockets.TcpClient("127.0.0.1", number) : Return True : End Using
@@ -94,16 +94,11 @@ Public Class UpdaterTests
     <Fact>
     Public Sub AutoUpdate_UnpacksAndRestartsTattooAgent()
         Using server As New ZipServer
-            Dim folder = UI.NewFolder()
+            Dim folder = UI.NewProgramFolder("Updater.exe")
             Try
-                For Each dll In Directory.GetFiles(UI.ProgramFolder, "*.dll")
-                    File.Copy(dll, Path.Combine(folder, Path.GetFileName(dll)))
-                Next
-                File.Copy(Path.Combine(UI.ProgramFolder, "Updater.exe"), Path.Combine(folder, "Updater.exe"))
-                File.Copy(Path.Combine(UI.ProgramFolder, "Host.exe"), Path.Combine(folder, "Host.exe"))
-                File.Copy(Path.Combine(UI.ProgramFolder, "Host.exe"), Path.Combine(folder, "Tattoo Agent.exe"))
-                File.WriteAllText(Path.Combine(folder, "Host.exe.config"),
-                                  File.ReadAllText(Path.Combine(UI.ProgramFolder, "Updater.exe.config")).Replace("https://www.obviro.example/Support/TA10.zip", server.Url))
+                File.Copy(Path.Combine(folder, "Host.exe"), Path.Combine(folder, "Tattoo Agent.exe"), True)
+                Dim config = Path.Combine(folder, "Host.exe.config")
+                File.WriteAllText(config, File.ReadAllText(config).Replace("https://www.obviro.example/Support/TA10.zip", server.Url))
 
                 Dim output = UI.RunHost(folder, "Updater.exe", "/TA10")
 

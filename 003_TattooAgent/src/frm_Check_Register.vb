@@ -128,7 +128,7 @@ Public Class frm_Check_Register
             cmd_Expired.Enabled = True
             cmd_Register.Text = "Lizenz-Daten Einlesen"
 
-            If modLock.sevLock_HasExpired() = 0 Or modLock.sevLock_DaysUsed() >= 30 Then
+            If modLock.sevLock_HasExpired() <> 0 Or modLock.sevLock_DaysUsed() >= 30 Then
                 Call modLock.sevLock_SetExpired(1)
 
                 Msg = "Bitte registrieren Sie Ihre Programm." & vbCr & _

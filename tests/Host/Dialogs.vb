@@ -23,14 +23,15 @@ Public Class Dialogs
     End Sub
 
     Private Sub tmrDialogs_Tick(sender As Object, e As EventArgs) Handles tmrDialogs.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse f.Tag Is Me Then Continue For
-            f.Tag = Me
-            Dim textField = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Seen.Add(If(textField IsNot Nothing, CStr(textField.GetValue(f)), f.Text))
-            If OnDialog IsNot Nothing Then OnDialog(f)
-            If f.Visible Then f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
-        Next
+        ' Only the innermost dialog is answered: one that opened another (a message box from its
+        ' Load, say) waits until that one is closed.
+        Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
+        If f Is Nothing OrElse f.Tag Is Me Then Return
+        f.Tag = Me
+        Dim textField = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Seen.Add(If(textField IsNot Nothing, CStr(textField.GetValue(f)), f.Text))
+        If OnDialog IsNot Nothing Then OnDialog(f)
+        If f.Visible Then f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
     End Sub
 
 End Class
