@@ -96,17 +96,23 @@ Friend Module UI
 
     ''' <summary>Raises a control's Click as a user's click does, also for a hidden control.</summary>
     Public Sub Click(control As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+        Raise(control, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Raises a control's event through its On… method, e.g. "OnKeyPress".</summary>
+    Public Sub Raise(control As Control, method As String, args As EventArgs)
+        control.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
     End Sub
 
     ''' <summary>
     ''' Runs "Host.exe part args" in the given program folder (which the caller has filled) and
     ''' returns the host's output once it ends.
     ''' </summary>
-    Public Function RunHost(folder As String, part As String, args As String, Optional answers As String = "") As String
+    Public Function RunHost(folder As String, part As String, args As String, Optional answers As String = "", Optional script As String = "") As String
         Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(folder, "Host.exe") & """ """ & part & """ " & args) With {
             .WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
         psi.EnvironmentVariables("HOST_ANSWERS") = answers
+        psi.EnvironmentVariables("HOST_SCRIPT") = script
         Using p = Process.Start(psi)
             Dim output = p.StandardOutput.ReadToEndAsync()
             If Not p.WaitForExit(60000) Then p.Kill() : Throw New TimeoutException(part & " did not end.")

@@ -1,18 +1,25 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Test helper: answers every modal dialog (message box, form shown with ShowDialog) that opens on
-''' the thread that made it, from a timer of that thread's message loop, and keeps its text.
+''' Test helper: answers every modal dialog (message box, form shown with ShowDialog, file
+''' dialog) that opens on the thread that made it, from a timer of that thread's message loop,
+''' and keeps its text.
 ''' </summary>
 Public Class Dialogs
 
     ''' <summary>The texts of the dialogs that were answered, in order.</summary>
     Public ReadOnly Seen As New List(Of String)
-    ''' <summary>How each next dialog is answered; OK when the queue is empty.</summary>
+    ''' <summary>How each next dialog is answered; OK (a file dialog: Cancel) when the queue is empty.</summary>
     Public ReadOnly Answers As New Queue(Of DialogResult)
+    ''' <summary>The file names that the next file dialogs are given and confirmed with.</summary>
+    Public ReadOnly Files As New Queue(Of String)
     ''' <summary>Called with a dialog form before it is answered; may fill it in or close it itself.</summary>
     Public OnDialog As Action(Of Form)
+    ''' <summary>False: dialog forms other than message and file boxes are left to the caller.</summary>
+    Public AnswerForms As Boolean = True
     Private WithEvents tmrDialogs As New Timer With {.Interval = 50}
+    Private ReadOnly Answered As New HashSet(Of Form)
+    Private ReadOnly Opened As New Dictionary(Of Form, Date)
 
     Public Sub New()
         tmrDialogs.Start()
@@ -22,16 +29,30 @@ Public Class Dialogs
         tmrDialogs.Stop()
     End Sub
 
+    Private Shared Function Field(owner As Object, type As Type, name As String) As Object
+        Return type.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(owner)
+    End Function
+
     Private Sub tmrDialogs_Tick(sender As Object, e As EventArgs) Handles tmrDialogs.Tick
         ' Only the innermost dialog is answered: one that opened another (a message box from its
         ' Load, say) waits until that one is closed.
         Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
-        If f Is Nothing OrElse f.Tag Is Me Then Return
-        f.Tag = Me
-        Dim textField = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Seen.Add(If(textField IsNot Nothing, CStr(textField.GetValue(f)), f.Text))
+        If f Is Nothing OrElse Answered.Contains(f) OrElse Not f.Visible Then Return
+        ' Mono's file dialog lists its folder on a thread of its own: it is answered a second later.
+        Dim fileDialog = TryCast(Field(f, f.GetType(), "owner"), FileDialog)
+        If Not Opened.ContainsKey(f) Then Opened(f) = Date.Now
+        If fileDialog IsNot Nothing AndAlso Date.Now < Opened(f).AddSeconds(1) Then Return
+        Answered.Add(f)
+        Dim text = Field(f, f.GetType(), "msgbox_text")
+        If text Is Nothing AndAlso fileDialog Is Nothing AndAlso Not AnswerForms Then Return
+        Seen.Add(If(text IsNot Nothing, CStr(text), f.Text))
         If OnDialog IsNot Nothing Then OnDialog(f)
-        If f.Visible Then f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+        If fileDialog IsNot Nothing AndAlso Files.Count > 0 Then
+            CType(Field(fileDialog, GetType(FileDialog), "fileNameComboBox"), ComboBox).Text = Files.Dequeue()
+            CType(Field(fileDialog, GetType(FileDialog), "openSaveButton"), Button).PerformClick()
+        ElseIf f.Visible Then
+            f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), If(fileDialog Is Nothing, DialogResult.OK, DialogResult.Cancel))
+        End If
     End Sub
 
 End Class

@@ -3,13 +3,17 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Test helper: "Host.exe Part.exe args…" runs the part's own start (its Main) with those
-''' arguments in this process, answering its dialogs with OK (or with the answers listed in the
-''' environment variable HOST_ANSWERS, e.g. "Yes,No") and printing "DIALOG: text" for each,
-''' followed by the texts of its controls.
+''' arguments in this process, answering its message boxes with OK (or with the answers listed in
+''' the environment variable HOST_ANSWERS, e.g. "Yes,No") and printing "DIALOG: text" for each,
+''' followed by the texts of its controls. Without HOST_SCRIPT its dialog forms are answered with
+''' OK too; with it ("cmd_Ende;txt_Name=Text;cmd_OK"), the steps click or fill in the named
+''' controls of the frontmost window, one after the other, each once that control is there.
 ''' Run under any other name (copied as "Tattoo Agent.exe", say), it only writes its arguments
 ''' into started.txt beside itself.
 ''' </summary>
 Module Host
+
+    Private ReadOnly Steps As New Queue(Of String)
 
     Sub Main(args As String())
         Dim self = Assembly.GetEntryAssembly().Location
@@ -22,11 +26,18 @@ Module Host
         For Each answer In If(Environment.GetEnvironmentVariable("HOST_ANSWERS"), "").Split({","c}, StringSplitOptions.RemoveEmptyEntries)
             dialogs.Answers.Enqueue(CType([Enum].Parse(GetType(DialogResult), answer), DialogResult))
         Next
+        For Each [step] In If(Environment.GetEnvironmentVariable("HOST_SCRIPT"), "").Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
+            Steps.Enqueue([step])
+        Next
+        dialogs.AnswerForms = Steps.Count = 0
         dialogs.OnDialog = Sub(f)
                                Console.WriteLine("DIALOG: " & dialogs.Seen.Last().Replace(vbCr, " ").Replace(vbLf, " "))
                                PrintControls(f)
                                Console.Out.Flush()
                            End Sub
+        Dim script As New Timer With {.Interval = 100}
+        AddHandler script.Tick, AddressOf NextStep
+        script.Start()
         Dim part = Assembly.LoadFrom(Path.GetFullPath(args(0)))
         part.EntryPoint.Invoke(Nothing, {args.Skip(1).ToArray()})
     End Sub
@@ -37,6 +48,24 @@ Module Host
             If c.Text <> "" Then Console.WriteLine("  " & c.Name & ": " & c.Text.Replace(vbCr, " ").Replace(vbLf, " "))
             PrintControls(c)
         Next
+    End Sub
+
+    ''' <summary>Carries out the next step on the frontmost window once its control is there.</summary>
+    Private Sub NextStep(sender As Object, e As EventArgs)
+        If Steps.Count = 0 Then Return
+        Dim top = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible)
+        If top Is Nothing Then Return
+        Dim parts = Steps.Peek().Split({"="c}, 2)
+        Dim target = top.Controls.Find(parts(0), True).FirstOrDefault()
+        If target Is Nothing OrElse Not target.Enabled Then Return
+        Steps.Dequeue()
+        Console.WriteLine("STEP: " & top.Name & ": " & String.Join("=", parts))
+        Console.Out.Flush()
+        If parts.Length = 2 Then
+            target.Text = parts(1)
+        Else
+            CType(target, IButtonControl).PerformClick()
+        End If
     End Sub
 
 End Module
