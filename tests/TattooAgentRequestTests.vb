@@ -5,14 +5,6 @@ Imports TA = Tattoo_Agent.My.MyProject
 ''' <summary>The jobs of the request form frm_Main, run through the program's own main window.</summary>
 Public Class TattooAgentRequestTests
 
-    ''' <summary>Shows the program's main window as it starts (the licence dialog is answered).</summary>
-    Private Shared Function ShowMain(dialogs As Host.Dialogs) As Tattoo_Agent.frm_Main
-        Dim frm = TA.Forms.frm_Main
-        frm.Show()
-        dialogs.Seen.Clear()
-        Return frm
-    End Function
-
     Sub New()
         UI.ResetTrial()
     End Sub
@@ -20,7 +12,7 @@ Public Class TattooAgentRequestTests
     <Fact>
     Public Sub NewRequest_AsksThenClearsOnYesOnly()
         Dim dialogs = UI.Run(Sub(d)
-                                 Dim frm = ShowMain(d)
+                                 Dim frm = UI.ShowMain(d)
                                  frm.txt_Vorname.Text = "Erika"
                                  frm.CheckBox05.Checked = True
                                  frm.cbo_Art.Text = "Asia"
@@ -47,7 +39,7 @@ Public Class TattooAgentRequestTests
     <Fact>
     Public Sub HealthBoxesAndTermsBox_ShowTheirState()
         UI.Run(Sub(d)
-                   Dim frm = ShowMain(d)
+                   Dim frm = UI.ShowMain(d)
                    frm.CheckBox13.Checked = True
                    Assert.Equal("Ja", frm.CheckBox13.Text)
                    Assert.Equal(Color.Red, frm.CheckBox13.ForeColor)
@@ -66,7 +58,7 @@ Public Class TattooAgentRequestTests
     Public Sub PostcodeSearch_CountsHitsAndTakesTheChosenOne()
         Dim counts As New List(Of String)
         UI.Run(Sub(d)
-                   Dim frm = ShowMain(d)
+                   Dim frm = UI.ShowMain(d)
                    d.OnDialog = Sub(dlg)
                                     Dim plz = TA.Forms.frm_PLZ
                                     plz.txt_Suchfeld.Text = "Bayern"
@@ -92,7 +84,7 @@ Public Class TattooAgentRequestTests
     <Fact>
     Public Sub MailCheck_ReplacesUmlautsAndJudgesTheAddress()
         Dim dialogs = UI.Run(Sub(d)
-                                 Dim frm = ShowMain(d)
+                                 Dim frm = UI.ShowMain(d)
                                  frm.txt_Mail.Text = "Jürgen.Müß@straße-ölbad.de"
                                  frm.cmd_Check_Mail.PerformClick()
                                  Assert.Equal("Juergen.Muess@strasse-oelbad.de", frm.txt_Mail.Text)
@@ -106,7 +98,7 @@ Public Class TattooAgentRequestTests
     <Fact>
     Public Sub Age_CountsCompletedYears()
         Dim dialogs = UI.Run(Sub(d)
-                                 Dim frm = ShowMain(d)
+                                 Dim frm = UI.ShowMain(d)
                                  frm.dtp_Geburtstag.Value = Date.Today.AddYears(-30)
                                  frm.cmd_Alter.PerformClick()
                                  frm.dtp_Geburtstag.Value = Date.Today.AddYears(-30).AddDays(1)
@@ -120,7 +112,7 @@ Public Class TattooAgentRequestTests
     <Fact>
     Public Sub DateCheck_RefusesAFutureDate()
         Dim dialogs = UI.Run(Sub(d)
-                                 Dim frm = ShowMain(d)
+                                 Dim frm = UI.ShowMain(d)
                                  frm.dtp_Datum.Value = Date.Today.AddDays(1)
                                  frm.cmd_Datum.PerformClick()
                                  frm.dtp_Datum.Value = Date.Today
@@ -134,7 +126,7 @@ Public Class TattooAgentRequestTests
     Public Sub SaveAndLoad_ARequestComesBackIntoEveryField()
         Dim file = Path.Combine(UI.NewFolder(), "Anfrage.tat")
         UI.Run(Sub(d)
-                   Dim frm = ShowMain(d)
+                   Dim frm = UI.ShowMain(d)
                    frm.dtp_Datum.Value = New Date(2026, 3, 2)
                    frm.cbo_Anrede.Text = "Frau"
                    frm.txt_Nachname.Text = "Müller"
@@ -173,7 +165,7 @@ Public Class TattooAgentRequestTests
     Public Sub Template_PathGoesIntoTheFieldAndOntoTheClipboard()
         Dim file = Path.Combine(UI.ProgramFolder, "PLZ.txt")
         UI.Run(Sub(d)
-                   Dim frm = ShowMain(d)
+                   Dim frm = UI.ShowMain(d)
                    frm.tp_Main.SelectedTab = frm.tp_Tattoo
                    d.Files.Enqueue(file)
                    frm.cmd_Vorlagen.PerformClick()
@@ -185,7 +177,7 @@ Public Class TattooAgentRequestTests
     <Fact>
     Public Sub Voucher_OnlyJaShowsTheTextBox()
         UI.Run(Sub(d)
-                   Dim frm = ShowMain(d)
+                   Dim frm = UI.ShowMain(d)
                    frm.tp_Main.SelectedTab = frm.tp_Tattoo
                    frm.cbo_Gutschein.SelectedItem = "Ja"
                    frm.txt_Gutschein.Text = "G-1"
@@ -205,7 +197,7 @@ Public Class TattooAgentRequestTests
     Public Sub WordAndPrint_FillTheConsentForm()
         Dim printed As New StringWriter
         UI.Run(Sub(d)
-                   Dim frm = ShowMain(d)
+                   Dim frm = UI.ShowMain(d)
                    frm.txt_Vorname.Text = "Erika"
                    frm.txt_Nachname.Text = "Muster"
                    frm.CheckBox02.Checked = True
@@ -237,7 +229,7 @@ Public Class TattooAgentRequestTests
         File.Move(template, template & ".weg")
         Try
             Dim dialogs = UI.Run(Sub(d)
-                                     Dim frm = ShowMain(d)
+                                     Dim frm = UI.ShowMain(d)
                                      frm.chk_AGB.Checked = True
                                      frm.cmd_Word.PerformClick()
                                  End Sub)
@@ -249,14 +241,8 @@ Public Class TattooAgentRequestTests
 
     <Fact>
     Public Sub Quit_AsksAndEndsOnYes()
-        Dim folder = UI.NewProgramFolder("Tattoo Agent.exe")
-        Try
-            Dim output = UI.RunHost(folder, "Tattoo Agent.exe", "", "No,Yes", "cmd_Ende;cmd_Beenden;cmd_Beenden")
-            Dim asked = output.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(l) l.StartsWith("DIALOG: Wollen Sie den Tattoo Agent"))
-            Assert.Equal(2, asked.Count())
-        Finally
-            Directory.Delete(folder, True)
-        End Try
+        UI.RunTattooAgent("", "No,Yes", "cmd_Ende;cmd_Beenden;cmd_Beenden",
+                          Sub(dialogs, output, folder) Assert.Equal(2, dialogs.Count(Function(l) l.StartsWith("DIALOG: Wollen Sie den Tattoo Agent"))))
     End Sub
 
 End Class

@@ -46,17 +46,13 @@ Public Class TattooAgentStartTests
     <Fact>
     Public Sub TrialStatus_After30Days_EndsTheProgram()
         UI.ResetTrial(Date.Today.AddDays(-30))
-        Dim folder = UI.NewProgramFolder("Tattoo Agent.exe")
-        Try
-            Dim output = UI.RunHost(folder, "Tattoo Agent.exe", "/ADMIN")
-            Dim dialogs = output.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(l) l.StartsWith("DIALOG: "))
-            Assert.Equal({"DIALOG: Bitte registrieren Sie Ihre Programm. Die Testzeit ist abgelaufen.", "DIALOG: Lizenzverwaltung"}, dialogs)
-            Assert.Contains("lblStatus_6: Testzeit abgelaufen", output)
-            Assert.Contains("lblStatus_3: 30", output)
-        Finally
-            Directory.Delete(folder, True)
-            UI.ResetTrial()
-        End Try
+        UI.RunTattooAgent("/ADMIN", "", "",
+                          Sub(dialogs, output, folder)
+                              Assert.Equal({"DIALOG: Bitte registrieren Sie Ihre Programm. Die Testzeit ist abgelaufen.", "DIALOG: Lizenzverwaltung"}, dialogs)
+                              Assert.Contains("lblStatus_6: Testzeit abgelaufen", output)
+                              Assert.Contains("lblStatus_3: 30", output)
+                          End Sub)
+        UI.ResetTrial()
     End Sub
 
 End Class

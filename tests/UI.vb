@@ -29,6 +29,32 @@ Friend Module UI
         End If
     End Sub
 
+    ''' <summary>Shows the Tattoo Agent's main window as it starts (the licence dialog is answered).</summary>
+    Public Function ShowMain(dialogs As Host.Dialogs) As Tattoo_Agent.frm_Main
+        Dim frm = Tattoo_Agent.My.MyProject.Forms.frm_Main
+        frm.Show()
+        dialogs.Seen.Clear()
+        Return frm
+    End Function
+
+    Private StepFailure As Exception
+
+    ''' <summary>
+    ''' Runs the steps in a dialog that has just opened, from the dialog's own message loop, then
+    ''' closes it; a failing step fails the test that Run is running.
+    ''' </summary>
+    Public Sub InDialog(f As Form, steps As Action)
+        Host.Dialogs.Later(Sub()
+                               Try
+                                   steps()
+                               Catch ex As Exception
+                                   If StepFailure Is Nothing Then StepFailure = ex
+                               Finally
+                                   If Not f.IsDisposed Then f.Close()
+                               End Try
+                           End Sub)
+    End Sub
+
     Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
     Private UiThread As Thread
 
@@ -58,14 +84,17 @@ Friend Module UI
                      Try
                          dialogs = New Host.Dialogs
                          body(dialogs)
+                         If StepFailure IsNot Nothing Then failure = StepFailure
                      Catch ex As Exception
                          failure = ex
                      Finally
                          dialogs.Stop()
-                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                         ' Closed dialogs are disposed too: Mono's finalizer of an undisposed form fails.
+                         For Each f As Form In Application.OpenForms.Cast(Of Form).Concat(dialogs.Forms).ToList()
                              f.Dispose()
                          Next
                          ResetDefaultForms()
+                         StepFailure = Nothing
                          finished.Set()
                      End Try
                  End Sub)
@@ -120,19 +149,32 @@ Friend Module UI
         End Using
     End Function
 
-    ''' <summary>
-    ''' A new program folder with the parts, stand-ins and data files of the test folder, and
-    ''' Host.exe with the given part's configuration.
-    ''' </summary>
-    Public Function NewProgramFolder(part As String) As String
+    ''' <summary>A new program folder with the parts, stand-ins, data files and Host.exe of the test folder.</summary>
+    Public Function NewProgramFolder() As String
         Dim folder = NewFolder()
         For Each f In Directory.GetFiles(ProgramFolder)
             Dim name = Path.GetFileName(f)
             If Not name.StartsWith("xunit") AndAlso Not name.StartsWith("Tests.") AndAlso Not name.EndsWith(".pdb") Then File.Copy(f, Path.Combine(folder, name))
         Next
-        File.Copy(Path.Combine(ProgramFolder, part & ".config"), Path.Combine(folder, "Host.exe.config"), True)
         Return folder
     End Function
+
+    ''' <summary>
+    ''' Runs "Tattoo Agent.exe args" by Host.exe in a new program folder (prepared first, if asked),
+    ''' hands the output's "DIALOG: " lines, the whole output and the folder to the check, and
+    ''' removes the folder.
+    ''' </summary>
+    Public Sub RunTattooAgent(args As String, answers As String, script As String, check As Action(Of String(), String, String),
+                              Optional prepare As Action(Of String) = Nothing)
+        Dim folder = NewProgramFolder()
+        Try
+            prepare?.Invoke(folder)
+            Dim output = RunHost(folder, "Tattoo Agent.exe", args, answers, script)
+            check(output.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(l) l.StartsWith("DIALOG: ")).ToArray(), output, folder)
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
 
     ''' <summary>A new empty folder under the system's temp folder.</summary>
     Public Function NewFolder() As String

@@ -94,10 +94,10 @@ Public Class UpdaterTests
     <Fact>
     Public Sub AutoUpdate_UnpacksAndRestartsTattooAgent()
         Using server As New ZipServer
-            Dim folder = UI.NewProgramFolder("Updater.exe")
+            Dim folder = UI.NewProgramFolder()
             Try
                 File.Copy(Path.Combine(folder, "Host.exe"), Path.Combine(folder, "Tattoo Agent.exe"), True)
-                Dim config = Path.Combine(folder, "Host.exe.config")
+                Dim config = Path.Combine(folder, "Updater.exe.config")
                 File.WriteAllText(config, File.ReadAllText(config).Replace("https://www.obviro.example/Support/TA10.zip", server.Url))
 
                 Dim output = UI.RunHost(folder, "Updater.exe", "/TA10")

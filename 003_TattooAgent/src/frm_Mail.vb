@@ -187,9 +187,9 @@ Public Class frm_Mail
         .Host = CStr(frm_Config.txt_SMTP.Text)
         ' A non-numeric port line raises here, outside the Try below.
         .Port = CInt(frm_Config.txt_Port.Text)
-        ' Order matters: setting UseDefaultCredentials replaces Credentials. Credentials must
-        ' therefore be assigned after it, or the configured user and password are lost.
-        .UseDefaultCredentials = True
+        ' The configured user and password are used, not the Windows login (which Mono cannot
+        ' give: setting UseDefaultCredentials to True throws there).
+        .UseDefaultCredentials = False
         .DeliveryMethod = SmtpDeliveryMethod.Network
         .Credentials = New System.Net.NetworkCredential(CStr(frm_Config.txt_User.Text), CStr(frm_Config.txt_Paßwort.Text))
       End With

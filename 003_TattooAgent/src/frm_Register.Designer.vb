@@ -164,7 +164,6 @@ Partial Class frm_Register
         'cmd_OK
         '
         Me.cmd_OK.BackColor = System.Drawing.SystemColors.Control
-        Me.cmd_OK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.cmd_OK.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
         Me.cmd_OK.Location = New System.Drawing.Point(183, 250)
         Me.cmd_OK.Name = "cmd_OK"

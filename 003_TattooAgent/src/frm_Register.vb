@@ -30,7 +30,8 @@ Public Class frm_Register
 
             ' Anzeigen, daß der Fall glücklich ausgegangen ist
             MsgBox("Herzlichen Glückwunsch. Die Lizenzdaten wurden korrekt eingegeben!", vbInformation, "Registrierung erfolgreich!")
-            Me.Close()
+            ' Only an accepted key closes the dialog with OK; a refused one keeps it open for another try.
+            Me.DialogResult = DialogResult.OK
         Else
             ' Benutzerdaten wieder zurück auf aktuelle setzen
             sevLock_ReadUserData()

@@ -19,10 +19,32 @@ Public Class Dialogs
     Public AnswerForms As Boolean = True
     Private WithEvents tmrDialogs As New Timer With {.Interval = 50}
     Private ReadOnly Answered As New HashSet(Of Form)
+    ''' <summary>Every dialog form seen, closed ones too.</summary>
+    Public ReadOnly Forms As New HashSet(Of Form)
     Private ReadOnly Opened As New Dictionary(Of Form, Date)
 
     Public Sub New()
         tmrDialogs.Start()
+    End Sub
+
+    ''' <summary>Whether the dialog has been seen (and answered where that is this class's part).</summary>
+    Public Function HasSeen(f As Form) As Boolean
+        Return Answered.Contains(f)
+    End Function
+
+    ''' <summary>
+    ''' Runs the action from this thread's message loop once the current event is done (a dialog
+    ''' that it opens then still gets its events; BeginInvoke is not used, as Mono drops it for a
+    ''' form that was hidden and shown again).
+    ''' </summary>
+    Public Shared Sub Later(action As Action)
+        Dim once As New Timer With {.Interval = 10}
+        AddHandler once.Tick, Sub()
+                                  once.Stop()
+                                  once.Dispose()
+                                  action()
+                              End Sub
+        once.Start()
     End Sub
 
     Public Sub [Stop]()
@@ -32,6 +54,15 @@ Public Class Dialogs
     Private Shared Function Field(owner As Object, type As Type, name As String) As Object
         Return type.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(owner)
     End Function
+
+    ''' <summary>A dialog that was closed may be shown again (a default form instance is only hidden).</summary>
+    Private Sub Forget(sender As Object, e As EventArgs)
+        Dim f = CType(sender, Form)
+        If f.Visible Then Return
+        Answered.Remove(f)
+        Opened.Remove(f)
+        RemoveHandler f.VisibleChanged, AddressOf Forget
+    End Sub
 
     Private Sub tmrDialogs_Tick(sender As Object, e As EventArgs) Handles tmrDialogs.Tick
         ' Only the innermost dialog is answered: one that opened another (a message box from its
@@ -43,14 +74,15 @@ Public Class Dialogs
         If Not Opened.ContainsKey(f) Then Opened(f) = Date.Now
         If fileDialog IsNot Nothing AndAlso Date.Now < Opened(f).AddSeconds(1) Then Return
         Answered.Add(f)
+        Forms.Add(f)
+        AddHandler f.VisibleChanged, AddressOf Forget
         Dim text = Field(f, f.GetType(), "msgbox_text")
-        If text Is Nothing AndAlso fileDialog Is Nothing AndAlso Not AnswerForms Then Return
         Seen.Add(If(text IsNot Nothing, CStr(text), f.Text))
         If OnDialog IsNot Nothing Then OnDialog(f)
         If fileDialog IsNot Nothing AndAlso Files.Count > 0 Then
             CType(Field(fileDialog, GetType(FileDialog), "fileNameComboBox"), ComboBox).Text = Files.Dequeue()
             CType(Field(fileDialog, GetType(FileDialog), "openSaveButton"), Button).PerformClick()
-        ElseIf f.Visible Then
+        ElseIf f.Visible AndAlso (AnswerForms OrElse text IsNot Nothing OrElse fileDialog IsNot Nothing) Then
             f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), If(fileDialog Is Nothing, DialogResult.OK, DialogResult.Cancel))
         End If
     End Sub

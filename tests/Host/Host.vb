@@ -14,6 +14,7 @@ Imports System.Reflection
 Module Host
 
     Private ReadOnly Steps As New Queue(Of String)
+    Private Answerer As Dialogs
 
     Sub Main(args As String())
         Dim self = Assembly.GetEntryAssembly().Location
@@ -22,24 +23,33 @@ Module Host
             Return
         End If
         Console.OutputEncoding = Text.Encoding.UTF8
-        Dim dialogs As New Dialogs
+        ' The part runs in an application domain of its own, as its own entry assembly with its own
+        ' configuration file, so that it sees itself (My.Application.Info) as when started alone.
+        Dim part = Path.GetFullPath(args(0))
+        Dim domain = AppDomain.CreateDomain(Path.GetFileNameWithoutExtension(part), Nothing,
+                                            New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(part), .ConfigurationFile = part & ".config"})
+        domain.DoCallBack(AddressOf StartDialogs)
+        domain.ExecuteAssembly(part, args.Skip(1).ToArray())
+    End Sub
+
+    ''' <summary>Answers the part's dialogs and runs the script, on the thread that runs the part.</summary>
+    Private Sub StartDialogs()
+        Answerer = New Dialogs
         For Each answer In If(Environment.GetEnvironmentVariable("HOST_ANSWERS"), "").Split({","c}, StringSplitOptions.RemoveEmptyEntries)
-            dialogs.Answers.Enqueue(CType([Enum].Parse(GetType(DialogResult), answer), DialogResult))
+            Answerer.Answers.Enqueue(CType([Enum].Parse(GetType(DialogResult), answer), DialogResult))
         Next
         For Each [step] In If(Environment.GetEnvironmentVariable("HOST_SCRIPT"), "").Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
             Steps.Enqueue([step])
         Next
-        dialogs.AnswerForms = Steps.Count = 0
-        dialogs.OnDialog = Sub(f)
-                               Console.WriteLine("DIALOG: " & dialogs.Seen.Last().Replace(vbCr, " ").Replace(vbLf, " "))
+        Answerer.AnswerForms = Steps.Count = 0
+        Answerer.OnDialog = Sub(f)
+                               Console.WriteLine("DIALOG: " & Answerer.Seen.Last().Replace(vbCr, " ").Replace(vbLf, " "))
                                PrintControls(f)
                                Console.Out.Flush()
                            End Sub
         Dim script As New Timer With {.Interval = 100}
         AddHandler script.Tick, AddressOf NextStep
         script.Start()
-        Dim part = Assembly.LoadFrom(Path.GetFullPath(args(0)))
-        part.EntryPoint.Invoke(Nothing, {args.Skip(1).ToArray()})
     End Sub
 
     ''' <summary>Prints "  name: text" for each control of the dialog that shows a text.</summary>
@@ -54,18 +64,21 @@ Module Host
     Private Sub NextStep(sender As Object, e As EventArgs)
         If Steps.Count = 0 Then Return
         Dim top = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible)
-        If top Is Nothing Then Return
+        If top Is Nothing OrElse top.Modal AndAlso Not Answerer.HasSeen(top) Then Return
         Dim parts = Steps.Peek().Split({"="c}, 2)
         Dim target = top.Controls.Find(parts(0), True).FirstOrDefault()
         If target Is Nothing OrElse Not target.Enabled Then Return
         Steps.Dequeue()
         Console.WriteLine("STEP: " & top.Name & ": " & String.Join("=", parts))
         Console.Out.Flush()
-        If parts.Length = 2 Then
-            target.Text = parts(1)
-        Else
-            CType(target, IButtonControl).PerformClick()
-        End If
+        ' Done after this tick, so that a dialog the step opens does not stop the script's timer.
+        Dialogs.Later(Sub()
+                          If parts.Length = 2 Then
+                              target.Text = parts(1)
+                          Else
+                              CType(target, IButtonControl).PerformClick()
+                          End If
+                      End Sub)
     End Sub
 
 End Module
