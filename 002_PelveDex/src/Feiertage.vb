@@ -97,13 +97,6 @@ Module Feiertage
                     ByVal nSize As Integer, _
                     ByVal lpFileName As String) As Integer
 
-    Private Declare Function GetPrivateProfileSection Lib "kernel32" _
-                    Alias "GetPrivateProfileSectionA" _
-                    (ByVal lpAppName As String, _
-                    ByVal lpReturnedString As String, _
-                    ByVal nSize As Integer, _
-                    ByVal lpFileName As String) As Integer
-
     Private Declare Function GetPrivateProfileString Lib "kernel32" _
                         Alias "GetPrivateProfileStringA" _
                     (ByVal lpApplicationName As String, _

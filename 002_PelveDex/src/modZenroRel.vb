@@ -89,6 +89,7 @@ Module modZenroRel
     Public Declare Function KillTimer Lib "user32" (ByVal hWnd As IntPtr, ByVal nIDEvent As Integer) As Integer
 
     Public CurrLang As Byte = 0
+    Public Const elDeutsch As Byte = 0 ' CurrLang of German; 1 is English
     Public LangChanged As Boolean = False
     Public DoProto As Boolean = False
     Public DoQuickInfos As Boolean = True

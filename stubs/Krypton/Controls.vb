@@ -1,0 +1,446 @@
+' Stand-in for the Krypton toolkit: its controls, each built on its WinForms counterpart, with the
+' properties the PelveDex designers and code set. Real behaviour only where the code relies on it.
+
+Imports System.ComponentModel
+Imports System.Drawing
+
+Namespace ComponentFactory.Krypton.Toolkit
+
+    Public Class ColorEventArgs
+        Inherits EventArgs
+        Public ReadOnly Property Color As Color
+
+        Public Sub New(color As Color)
+            Me.Color = color
+        End Sub
+    End Class
+
+    ''' <summary>Keeps the palette the forms choose; the stand-in draws in the WinForms look.</summary>
+    Public Class KryptonManager
+        Inherits Component
+        Private Shared mode As PaletteModeManager = PaletteModeManager.Office2007Blue
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(container As IContainer)
+            container.Add(Me)
+        End Sub
+
+        Public Property GlobalPaletteMode As PaletteModeManager
+            Get
+                Return mode
+            End Get
+            Set(value As PaletteModeManager)
+                mode = value
+            End Set
+        End Property
+
+        Public Shared ReadOnly Property CurrentGlobalPaletteMode As PaletteModeManager
+            Get
+                Return mode
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>A button spec: a small button of a form, page or combo box, raising Click.</summary>
+    Public Class ButtonSpec
+        Inherits Component
+        Public Event Click As EventHandler
+
+        Public Property Text As String
+        Public Property ExtraText As String
+        Public Property Image As Image
+        Public Property UniqueName As String
+        Public Property Style As PaletteButtonStyle
+        Public Property Type As PaletteButtonSpecStyle
+        Public Property Orientation As PaletteButtonOrientationStub
+        Public Property Edge As PaletteRelativeAlign
+        Public Property ToolTipTitle As String
+        Public Property ToolTipBody As String
+        Public Property ToolTipStyle As LabelStyle
+        Public Property Visible As Boolean = True
+        Public Property Enabled As ButtonEnabledStub
+        Public Property Checked As ButtonCheckState
+
+        Public Sub PerformClick()
+            RaiseEvent Click(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+    Public Enum PaletteButtonOrientationStub
+        Inherit = 0
+    End Enum
+
+    Public Enum ButtonEnabledStub
+        Container = 0
+        [True] = 1
+        [False] = 2
+    End Enum
+
+    Public Class ButtonSpecAny
+        Inherits ButtonSpec
+    End Class
+
+    Public Class ButtonSpecCollection
+        Inherits List(Of ButtonSpec)
+    End Class
+
+    Public Class KryptonForm
+        Inherits Form
+        Private paletteChoice As PaletteMode = PaletteMode.Global
+
+        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public Property TextExtra As String
+        Public Property AllowButtonSpecToolTips As Boolean
+        Public Property AllowFormChrome As Boolean = True
+
+        Public Property PaletteMode As PaletteMode
+            Get
+                Return If(paletteChoice = PaletteMode.Global, CType(KryptonManager.CurrentGlobalPaletteMode, PaletteMode), paletteChoice)
+            End Get
+            Set(value As PaletteMode)
+                paletteChoice = value
+            End Set
+        End Property
+    End Class
+
+    Public Class KryptonPanel
+        Inherits Panel
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public ReadOnly Property StateDisabled As New PaletteState(Me)
+        Public Property PanelBackStyle As PaletteBackStyle
+        Public Property PaletteMode As PaletteMode
+
+        Public Sub New()
+            SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer, True)
+        End Sub
+
+        Protected Overrides Sub OnPaintBackground(e As PaintEventArgs)
+            MyBase.OnPaintBackground(e)
+            KryptonPaint.PaintBack(e.Graphics, ClientRectangle, StateNormal, StateCommon)
+        End Sub
+    End Class
+
+    ''' <summary>The content panel of a group or group box, painted with the group's back colours.</summary>
+    Public Class KryptonGroupPanel
+        Inherits KryptonPanel
+        Private ReadOnly groupStates As PaletteState()
+
+        Friend Sub New(ParamArray groupStates As PaletteState())
+            Me.groupStates = groupStates
+            Dock = DockStyle.Fill
+        End Sub
+
+        Protected Overrides Sub OnPaintBackground(e As PaintEventArgs)
+            MyBase.OnPaintBackground(e)
+            KryptonPaint.PaintBack(e.Graphics, ClientRectangle, groupStates)
+        End Sub
+    End Class
+
+    Public Class KryptonGroup
+        Inherits Panel
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public ReadOnly Property Panel As KryptonGroupPanel
+        Public Property GroupBackStyle As PaletteBackStyle
+        Public Property PaletteMode As PaletteMode
+
+        Public Sub New()
+            Panel = New KryptonGroupPanel(StateNormal, StateCommon)
+            Controls.Add(Panel)
+        End Sub
+    End Class
+
+    Public Class KryptonGroupBox
+        Inherits GroupBox
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public ReadOnly Property Values As New ContentValues(Me)
+        Public ReadOnly Property Panel As KryptonGroupPanel
+        Public Property CaptionStyle As LabelStyle
+        Public Property PaletteMode As PaletteMode
+
+        Public Sub New()
+            Panel = New KryptonGroupPanel(StateNormal, StateCommon)
+            Controls.Add(Panel)
+        End Sub
+    End Class
+
+    Public Class KryptonHeaderGroup
+        Inherits KryptonGroupBox
+        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection
+    End Class
+
+    Public Class KryptonButton
+        Inherits Button
+
+        Public ReadOnly Property Values As New ContentValues(Me)
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public ReadOnly Property StatePressed As New PaletteState(Me)
+        Public ReadOnly Property StateTracking As New PaletteState(Me)
+        Public ReadOnly Property StateDisabled As New PaletteState(Me)
+        Public ReadOnly Property OverrideFocus As New PaletteState(Me)
+        Public Property ButtonStyle As ButtonStyle
+        Public Property PaletteMode As PaletteMode
+        Public Property Orientation As VisualOrientation
+    End Class
+
+    ''' <summary>A button that keeps a pressed state: a click flips Checked before Click is raised.</summary>
+    Public Class KryptonCheckButton
+        Inherits KryptonButton
+        Private pressed As Boolean
+
+        Public Event CheckedChanged As EventHandler
+        Public ReadOnly Property StateCheckedNormal As New PaletteState(Me)
+
+        Public Property Checked As Boolean
+            Get
+                Return pressed
+            End Get
+            Set(value As Boolean)
+                If value = pressed Then Return
+                pressed = value
+                BackColor = If(value, SystemColors.ControlDark, SystemColors.Control)
+                RaiseEvent CheckedChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Protected Overrides Sub OnClick(e As EventArgs)
+            Checked = Not Checked
+            MyBase.OnClick(e)
+        End Sub
+    End Class
+
+    Public Class KryptonCheckBox
+        Inherits CheckBox
+
+        Public ReadOnly Property Values As New ContentValues(Me)
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public ReadOnly Property OverrideFocus As New PaletteState(Me)
+        Public Property LabelStyle As LabelStyle
+        Public Property CheckPosition As VisualOrientation
+        Public Property PaletteMode As PaletteMode
+    End Class
+
+    ''' <summary>
+    ''' A radio button: checking it unchecks its checked siblings first (raising their
+    ''' CheckedChanged), then raises its own, as the toolkit does.
+    ''' </summary>
+    Public Class KryptonRadioButton
+        Inherits RadioButton
+
+        Public Sub New()
+            AutoCheck = False
+        End Sub
+
+        Public ReadOnly Property Values As New ContentValues(Me)
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public ReadOnly Property OverrideFocus As New PaletteState(Me)
+        Public Property LabelStyle As LabelStyle
+        Public Property PaletteMode As PaletteMode
+        Public Property CheckPosition As VisualOrientation
+
+        Public Shadows Property Checked As Boolean
+            Get
+                Return MyBase.Checked
+            End Get
+            Set(value As Boolean)
+                If value = MyBase.Checked Then Return
+                If value AndAlso Parent IsNot Nothing Then
+                    For Each sibling In Parent.Controls.OfType(Of KryptonRadioButton)().Where(Function(r) r IsNot Me AndAlso r.Checked).ToList()
+                        sibling.Checked = False
+                    Next
+                End If
+                MyBase.Checked = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnClick(e As EventArgs)
+            Checked = True
+            MyBase.OnClick(e)
+        End Sub
+    End Class
+
+    ''' <summary>An entry of a Krypton list or combo box; it shows its ShortText.</summary>
+    Public Class KryptonListItem
+        Inherits Component
+        Public Property ShortText As String
+        Public Property LongText As String
+        Public Property Image As Image
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(shortText As String)
+            Me.ShortText = shortText
+        End Sub
+
+        Public Overrides Function ToString() As String
+            Return ShortText
+        End Function
+    End Class
+
+    ''' <summary>A combo box; in a DropDownList, setting Text selects the item with that text.</summary>
+    Public Class KryptonComboBox
+        Inherits ComboBox
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public ReadOnly Property StateActive As New PaletteState(Me)
+        Public Property PaletteMode As PaletteMode
+        Public Property AllowButtonSpecToolTips As Boolean
+
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                If DropDownStyle = ComboBoxStyle.DropDownList Then
+                    SelectedIndex = FindStringExact(value)
+                Else
+                    MyBase.Text = value
+                End If
+            End Set
+        End Property
+    End Class
+
+    Public Class KryptonListBox
+        Inherits ListBox
+
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public Property PaletteMode As PaletteMode
+    End Class
+
+    Public Class KryptonTextBox
+        Inherits TextBox
+
+        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public ReadOnly Property StateActive As New PaletteState(Me)
+        Public Property PaletteMode As PaletteMode
+        Public Property AlwaysActive As Boolean
+    End Class
+
+    Public Class KryptonLabel
+        Inherits Label
+
+        Public Sub New()
+            AutoSize = True
+        End Sub
+
+        Public ReadOnly Property Values As New ContentValues(Me)
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public Property LabelStyle As LabelStyle
+        Public Property PaletteMode As PaletteMode
+        Public Property Orientation As VisualOrientation
+    End Class
+
+    Public Class KryptonWrapLabel
+        Inherits Label
+
+        Public ReadOnly Property StateCommon As New PaletteState(Me)
+        Public ReadOnly Property StateNormal As New PaletteState(Me)
+        Public Property LabelStyle As LabelStyle
+        Public Property PaletteMode As PaletteMode
+    End Class
+
+    ''' <summary>A button that opens its ContextMenuStrip below itself when clicked.</summary>
+    Public Class KryptonDropButton
+        Inherits KryptonButton
+        Public Property Splitter As Boolean
+        Public Property DropDownPosition As VisualOrientation
+
+        Protected Overrides Sub OnClick(e As EventArgs)
+            MyBase.OnClick(e)
+            If ContextMenuStrip IsNot Nothing Then ContextMenuStrip.Show(Me, New Point(0, Height))
+        End Sub
+    End Class
+
+    ''' <summary>The texts of a colour button's menu.</summary>
+    Public Class ColorButtonStrings
+        Public Property ThemeColors As String
+        Public Property StandardColors As String
+        Public Property RecentColors As String
+        Public Property NoColor As String
+        Public Property MoreColors As String
+    End Class
+
+    ''' <summary>A button that lets the user choose a colour and raises SelectedColorChanged with it.</summary>
+    Public Class KryptonColorButton
+        Inherits KryptonButton
+        Private chosen As Color = Color.Empty
+
+        Public Event SelectedColorChanged As EventHandler(Of ColorEventArgs)
+        Public ReadOnly Property Strings As New ColorButtonStrings
+        Public Property Splitter As Boolean
+
+        Public Property SelectedColor As Color
+            Get
+                Return chosen
+            End Get
+            Set(value As Color)
+                If value = chosen Then Return
+                chosen = value
+                Invalidate()
+                RaiseEvent SelectedColorChanged(Me, New ColorEventArgs(value))
+            End Set
+        End Property
+
+        Protected Overrides Sub OnClick(e As EventArgs)
+            MyBase.OnClick(e)
+            Using dlg As New ColorDialog With {.Color = chosen}
+                If dlg.ShowDialog(FindForm()) = DialogResult.OK Then SelectedColor = dlg.Color
+            End Using
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If chosen.IsEmpty Then Return
+            Using brush As New SolidBrush(chosen)
+                e.Graphics.FillRectangle(brush, 4, Height - 7, Width - 8, 4)
+            End Using
+        End Sub
+    End Class
+
+End Namespace
