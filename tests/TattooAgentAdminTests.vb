@@ -32,10 +32,8 @@ Public Class TattooAgentAdminTests
                           frm.cbo_Künstler.Text = "Ben Farbe"
                           frm.txt_Mail.Text = "kunde@example.de"
                           frm.chk_AGB.Checked = True
-                          d.AnswerForms = False
                           d.OnDialog = Sub(f)
-                                           If TypeOf f Is frm_Mail Then UI.InDialog(f, Sub() steps(CType(f, frm_Mail), d))
-                                           If TypeOf f Is frm_Config Then UI.InDialog(f, Sub() Return)
+                                           If TypeOf f Is frm_Mail Then UI.InDialog(d, f, Sub() steps(CType(f, frm_Mail), d))
                                        End Sub
                           frm.cmd_Mail.PerformClick()
                       End Sub)
@@ -100,10 +98,9 @@ Public Class TattooAgentAdminTests
         Dim opened As String = Nothing
         UI.Run(Sub(d)
                    Dim frm = UI.ShowMain(d)
-                   d.AnswerForms = False
                    d.OnDialog = Sub(f)
                                     If TypeOf f IsNot frm_Config Then Return
-                                    UI.InDialog(f, Sub()
+                                    UI.InDialog(d, f, Sub()
                                                                  Dim cfg = CType(f, frm_Config)
                                                                  opened = cfg.txt_Studio.Text
                                                                  d.Files.Enqueue(other)
@@ -148,10 +145,9 @@ Public Class TattooAgentAdminTests
         Dim registerTexts As New List(Of String)
         Dim dialogs = UI.Run(Sub(d)
                                  Dim frm = UI.ShowMain(d)
-                                 d.AnswerForms = False
                                  d.OnDialog = Sub(f)
                                                   If TypeOf f Is frm_Check_Register Then
-                                                      UI.InDialog(f, Sub()
+                                                      UI.InDialog(d, f, Sub()
                                                                                    Dim chk = CType(f, frm_Check_Register)
                                                                                    registerTexts.Add(chk.Label1.Text)
                                                                                    registerTexts.Add(chk.lblStatus_1.Text)
@@ -161,7 +157,7 @@ Public Class TattooAgentAdminTests
                                                                                    chk.cmd_Ende.PerformClick()
                                                                                End Sub)
                                                   ElseIf TypeOf f Is frm_Register Then
-                                                      UI.InDialog(f, Sub()
+                                                      UI.InDialog(d, f, Sub()
                                                                                    Dim reg = CType(f, frm_Register)
                                                                                    reg.txt_Name.Text = "Erika Beispiel"
                                                                                    reg.txt_Lizenz.Text = "1234-5678"

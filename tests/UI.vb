@@ -43,7 +43,8 @@ Friend Module UI
     ''' Runs the steps in a dialog that has just opened, from the dialog's own message loop, then
     ''' closes it; a failing step fails the test that Run is running.
     ''' </summary>
-    Public Sub InDialog(f As Form, steps As Action)
+    Public Sub InDialog(dialogs As Host.Dialogs, f As Form, steps As Action)
+        dialogs.TakenOver.Add(f)
         Host.Dialogs.Later(Sub()
                                Try
                                    steps()

@@ -252,8 +252,9 @@ Namespace ComponentFactory.Krypton.Toolkit
     End Class
 
     ''' <summary>
-    ''' A radio button: checking it unchecks its checked siblings first (raising their
-    ''' CheckedChanged), then raises its own, as the toolkit does.
+    ''' A radio button: once checked, it unchecks its checked siblings (raising their
+    ''' CheckedChanged, while it already reads as checked) and then raises its own, as the toolkit
+    ''' does.
     ''' </summary>
     Public Class KryptonRadioButton
         Inherits RadioButton
@@ -270,20 +271,14 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Property PaletteMode As PaletteMode
         Public Property CheckPosition As VisualOrientation
 
-        Public Shadows Property Checked As Boolean
-            Get
-                Return MyBase.Checked
-            End Get
-            Set(value As Boolean)
-                If value = MyBase.Checked Then Return
-                If value AndAlso Parent IsNot Nothing Then
-                    For Each sibling In Parent.Controls.OfType(Of KryptonRadioButton)().Where(Function(r) r IsNot Me AndAlso r.Checked).ToList()
-                        sibling.Checked = False
-                    Next
-                End If
-                MyBase.Checked = value
-            End Set
-        End Property
+        Protected Overrides Sub OnCheckedChanged(e As EventArgs)
+            If Checked AndAlso Parent IsNot Nothing Then
+                For Each sibling In Parent.Controls.OfType(Of KryptonRadioButton)().Where(Function(r) r IsNot Me AndAlso r.Checked).ToList()
+                    sibling.Checked = False
+                Next
+            End If
+            MyBase.OnCheckedChanged(e)
+        End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)
             Checked = True

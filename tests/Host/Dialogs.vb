@@ -17,6 +17,8 @@ Public Class Dialogs
     Public OnDialog As Action(Of Form)
     ''' <summary>False: dialog forms other than message and file boxes are left to the caller.</summary>
     Public AnswerForms As Boolean = True
+    ''' <summary>Dialogs the caller has taken over (it closes them itself).</summary>
+    Public ReadOnly TakenOver As New HashSet(Of Form)
     Private WithEvents tmrDialogs As New Timer With {.Interval = 50}
     Private ReadOnly Answered As New HashSet(Of Form)
     ''' <summary>Every dialog form seen, closed ones too.</summary>
@@ -61,6 +63,7 @@ Public Class Dialogs
         If f.Visible Then Return
         Answered.Remove(f)
         Opened.Remove(f)
+        TakenOver.Remove(f)
         RemoveHandler f.VisibleChanged, AddressOf Forget
     End Sub
 
@@ -69,6 +72,8 @@ Public Class Dialogs
         ' Load, say) waits until that one is closed.
         Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
         If f Is Nothing OrElse Answered.Contains(f) OrElse Not f.Visible Then Return
+        ' A form whose Load is still running (and pumps messages) is not shown yet.
+        If Not CBool(If(Field(f, GetType(Form), "shown_raised"), True)) Then Return
         ' Mono's file dialog lists its folder on a thread of its own: it is answered a second later.
         Dim fileDialog = TryCast(Field(f, f.GetType(), "owner"), FileDialog)
         If Not Opened.ContainsKey(f) Then Opened(f) = Date.Now
@@ -82,7 +87,7 @@ Public Class Dialogs
         If fileDialog IsNot Nothing AndAlso Files.Count > 0 Then
             CType(Field(fileDialog, GetType(FileDialog), "fileNameComboBox"), ComboBox).Text = Files.Dequeue()
             CType(Field(fileDialog, GetType(FileDialog), "openSaveButton"), Button).PerformClick()
-        ElseIf f.Visible AndAlso (AnswerForms OrElse text IsNot Nothing OrElse fileDialog IsNot Nothing) Then
+        ElseIf f.Visible AndAlso Not TakenOver.Contains(f) AndAlso (AnswerForms OrElse text IsNot Nothing OrElse fileDialog IsNot Nothing) Then
             f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), If(fileDialog Is Nothing, DialogResult.OK, DialogResult.Cancel))
         End If
     End Sub

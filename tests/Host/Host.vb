@@ -6,8 +6,9 @@ Imports System.Reflection
 ''' arguments in this process, answering its message boxes with OK (or with the answers listed in
 ''' the environment variable HOST_ANSWERS, e.g. "Yes,No") and printing "DIALOG: text" for each,
 ''' followed by the texts of its controls. Without HOST_SCRIPT its dialog forms are answered with
-''' OK too; with it ("cmd_Ende;txt_Name=Text;cmd_OK"), the steps click or fill in the named
-''' controls of the frontmost window, one after the other, each once that control is there.
+''' OK too; with it ("cmd_Ende;txt_Name=Text;cmd_OK;!close"), the steps click or fill in the named
+''' controls of the frontmost window (or close it), one after the other, each once that control is
+''' there.
 ''' Run under any other name (copied as "Tattoo Agent.exe", say), it only writes its arguments
 ''' into started.txt beside itself.
 ''' </summary>
@@ -66,6 +67,11 @@ Module Host
         Dim top = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible)
         If top Is Nothing OrElse top.Modal AndAlso Not Answerer.HasSeen(top) Then Return
         Dim parts = Steps.Peek().Split({"="c}, 2)
+        If parts(0) = "!close" Then
+            Steps.Dequeue()
+            Dialogs.Later(AddressOf top.Close)
+            Return
+        End If
         Dim target = top.Controls.Find(parts(0), True).FirstOrDefault()
         If target Is Nothing OrElse Not target.Enabled Then Return
         Steps.Dequeue()
