@@ -6,8 +6,12 @@ Imports XL = Microsoft.Office.Interop.Excel
 ''' <summary>The add-in's own code, its start and its ribbon jobs, loaded as the host loads it.</summary>
 Public Class PelveDexTests
 
-    ''' <summary>The add-in's settings and data folder start afresh, with its holiday file installed.</summary>
     Sub New()
+        ResetAddin()
+    End Sub
+
+    ''' <summary>The add-in's settings and data folder start afresh, with its holiday file installed.</summary>
+    Friend Shared Sub ResetAddin()
         Try
             DeleteSetting("DranoNia")
         Catch ex As ArgumentException

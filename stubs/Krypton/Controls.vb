@@ -305,7 +305,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Function
     End Class
 
-    ''' <summary>A combo box; in a DropDownList, setting Text selects the item with that text.</summary>
+    ''' <summary>A combo box; in a DropDownList, Text is the selected item's, and setting it selects the item with that text.</summary>
     Public Class KryptonComboBox
         Inherits ComboBox
         Implements ISupportInitialize
@@ -325,6 +325,7 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Public Overrides Property Text As String
             Get
+                If DropDownStyle = ComboBoxStyle.DropDownList Then Return If(SelectedIndex < 0, "", GetItemText(SelectedItem))
                 Return MyBase.Text
             End Get
             Set(value As String)
