@@ -320,10 +320,6 @@ Namespace Microsoft.Office.Interop.Excel
             Parent.Application.ActiveWorkbook = Parent
         End Sub
 
-        Public Sub Activate()
-            [Select]()
-        End Sub
-
         ''' <summary>Removes the sheet; the one after it (or before it) becomes active.</summary>
         Public Sub Delete()
             Dim list = Parent.Sheets.List

@@ -118,15 +118,6 @@ Namespace Microsoft.Office.Interop.Excel
             End Set
         End Property
 
-        Public Property Value2 As Object
-            Get
-                Return Value
-            End Get
-            Set(value As Object)
-                Me.Value = value
-            End Set
-        End Property
-
         Public Property Text As Object
             Get
                 Return If(Value Is Nothing, "", CStr(Value))
@@ -254,10 +245,6 @@ Namespace Microsoft.Office.Interop.Excel
         Public Sub [Select]()
             Worksheet.Select()
             Worksheet.Selection = Me
-        End Sub
-
-        Public Sub Activate()
-            [Select]()
         End Sub
 
         Public Function Characters(Optional Start As Object = Nothing, Optional Length As Object = Nothing) As Characters

@@ -54,29 +54,17 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Property UniqueName As String
         Public Property Style As PaletteButtonStyle
         Public Property Type As PaletteButtonSpecStyle
-        Public Property Orientation As PaletteButtonOrientationStub
         Public Property Edge As PaletteRelativeAlign
         Public Property ToolTipTitle As String
         Public Property ToolTipBody As String
         Public Property ToolTipStyle As LabelStyle
         Public Property Visible As Boolean = True
-        Public Property Enabled As ButtonEnabledStub
         Public Property Checked As ButtonCheckState
 
         Public Sub PerformClick()
             RaiseEvent Click(Me, EventArgs.Empty)
         End Sub
     End Class
-
-    Public Enum PaletteButtonOrientationStub
-        Inherit = 0
-    End Enum
-
-    Public Enum ButtonEnabledStub
-        Container = 0
-        [True] = 1
-        [False] = 2
-    End Enum
 
     Public Class ButtonSpecAny
         Inherits ButtonSpec

@@ -158,10 +158,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Calendar = 5
     End Enum
 
-    Public Enum LabelStyleCaption
-        GroupBoxCaption = 0
-    End Enum
-
 End Namespace
 
 Namespace ComponentFactory.Krypton.Navigator
@@ -185,19 +181,6 @@ Namespace ComponentFactory.Krypton.Navigator
         HeaderBarCheckButtonGroup = 8
         Panel = 9
         Group = 10
-    End Enum
-
-    <Flags>
-    Public Enum KryptonPageFlags
-        None = 0
-        AllowPageDrag = 1
-        DockingAllowAutoHidden = 2
-        DockingAllowDocked = 4
-        DockingAllowFloating = 8
-        DockingAllowWorkspace = 16
-        DockingAllowNavigator = 32
-        DockingAllowClose = 64
-        All = 127
     End Enum
 
 End Namespace
