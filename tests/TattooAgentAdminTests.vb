@@ -183,13 +183,21 @@ Public Class TattooAgentAdminTests
 
     <Fact>
     Public Sub Update_StartsTheUpdaterAndEnds()
-        UI.RunTattooAgent("/ADMIN", "OK", "cmd_Ende;cmd_Update",
-                          Sub(dialogs, output, folder)
-                              Assert.Contains("DIALOG: Das automatische Update wird nun gestartet.", output)
-                              UI.WaitFor(Function() File.Exists(Path.Combine(folder, "started.txt")), 15)
-                              Assert.Equal("/TA10", File.ReadAllText(Path.Combine(folder, "started.txt")))
-                          End Sub,
-                          Sub(folder) File.Copy(Path.Combine(folder, "Host.exe"), Path.Combine(folder, "Updater.exe"), True))
+        Using server As New ZipServer
+            UI.RunTattooAgent("/ADMIN", "OK", "cmd_Ende;cmd_Update",
+                              Sub(dialogs, output, folder)
+                                  Try
+                                      Assert.Contains("DIALOG: Das automatische Update wird nun gestartet.", output)
+                                      ' The real Updater, started from the program folder, downloads and unpacks.
+                                      UI.WaitFor(Function() File.Exists(Path.Combine(folder, "Neu2.txt")), 30)
+                                      Assert.True(File.Exists(Path.Combine(folder, "Neu1.txt")))
+                                      Assert.True(File.Exists(Path.Combine(folder, "Neu2.txt")))
+                                  Finally
+                                      UI.EndStartedFrom(folder)
+                                  End Try
+                              End Sub,
+                              AddressOf server.PointUpdaterAt)
+        End Using
     End Sub
 
     <Fact>

@@ -143,10 +143,18 @@ Friend Module UI
             .WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
         psi.EnvironmentVariables("HOST_ANSWERS") = answers
         psi.EnvironmentVariables("HOST_SCRIPT") = script
-        Using p = Process.Start(psi)
-            Dim output = p.StandardOutput.ReadToEndAsync()
+        Dim output As New Text.StringBuilder
+        Dim ended As New ManualResetEventSlim
+        Using p As New Process With {.StartInfo = psi}
+            AddHandler p.OutputDataReceived, Sub(sender, e)
+                                                 If e.Data Is Nothing Then ended.Set() Else SyncLock output : output.Append(e.Data).Append(vbLf) : End SyncLock
+                                             End Sub
+            p.Start()
+            p.BeginOutputReadLine()
             If Not p.WaitForExit(60000) Then p.Kill() : Throw New TimeoutException(part & " did not end.")
-            Return output.Result
+            ' A program that the part started holds the output open; the host's own lines are read by then.
+            ended.Wait(2000)
+            SyncLock output : Return output.ToString() : End SyncLock
         End Using
     End Function
 
@@ -175,6 +183,16 @@ Friend Module UI
         Finally
             Directory.Delete(folder, True)
         End Try
+    End Sub
+
+    ''' <summary>Ends, by their process ids, the programs that run from the given folder.</summary>
+    Public Sub EndStartedFrom(folder As String)
+        For Each proc In Directory.GetDirectories("/proc").Where(Function(d) Path.GetFileName(d).All(AddressOf Char.IsDigit))
+            Try
+                If File.ReadAllText(Path.Combine(proc, "cmdline")).Contains(folder & "/") Then Process.GetProcessById(CInt(Path.GetFileName(proc))).Kill()
+            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is ArgumentException
+            End Try
+        Next
     End Sub
 
     ''' <summary>A new empty folder under the system's temp folder.</summary>

@@ -4,40 +4,46 @@ Imports System.Net
 Imports Xunit
 Imports Updater
 
+''' <summary>Serves one zip of two small files at /TA10.zip on 127.0.0.1 (404 for anything else).</summary>
+Friend Class ZipServer
+    Implements IDisposable
+    Private ReadOnly folder As String = UI.NewFolder()
+    Private ReadOnly server As Process
+    Public ReadOnly Url As String
+
+    Public Sub New()
+        Using zip = ZipFile.Open(Path.Combine(folder, "TA10.zip"), ZipArchiveMode.Create)
+            For Each name In {"Neu1.txt", "Neu2.txt"}
+                Using w As New StreamWriter(zip.CreateEntry(name).Open()) : w.Write("Inhalt " & name) : End Using
+            Next
+        End Using
+        Dim port = New Sockets.TcpListener(IPAddress.Loopback, 0)
+        port.Start() : Dim number = CType(port.LocalEndpoint, IPEndPoint).Port : port.Stop()
+        Url = "http://127.0.0.1:" & number & "/TA10.zip"
+        server = Process.Start(New ProcessStartInfo("python3", "-m http.server --bind 127.0.0.1 " & number) With {.WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
+        UI.WaitFor(Function()
+                       Try
+                           Using c As New Sockets.TcpClient("127.0.0.1", number) : Return True : End Using
+                       Catch
+                           Return False
+                       End Try
+                   End Function, 10)
+    End Sub
+
+    ''' <summary>Points Updater.exe.config in the program folder at this server.</summary>
+    Public Sub PointUpdaterAt(folder As String)
+        Dim config = Path.Combine(folder, "Updater.exe.config")
+        File.WriteAllText(config, File.ReadAllText(config).Replace("https://www.obviro.example/Support/TA10.zip", Url))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        server.Kill()
+        server.WaitForExit()
+        Directory.Delete(folder, True)
+    End Sub
+End Class
+
 Public Class UpdaterTests
-
-    ''' <summary>Serves one zip of two small files at /TA10.zip on 127.0.0.1 (404 for anything else).</summary>
-    Private Class ZipServer
-        Implements IDisposable
-        Private ReadOnly folder As String = UI.NewFolder()
-        Private ReadOnly server As Process
-        Public ReadOnly Url As String
-
-        Public Sub New()
-            Using zip = ZipFile.Open(Path.Combine(folder, "TA10.zip"), ZipArchiveMode.Create)
-                For Each name In {"Neu1.txt", "Neu2.txt"}
-                    Using w As New StreamWriter(zip.CreateEntry(name).Open()) : w.Write("Inhalt " & name) : End Using
-                Next
-            End Using
-            Dim port = New Sockets.TcpListener(IPAddress.Loopback, 0)
-            port.Start() : Dim number = CType(port.LocalEndpoint, IPEndPoint).Port : port.Stop()
-            Url = "http://127.0.0.1:" & number & "/TA10.zip"
-            server = Process.Start(New ProcessStartInfo("python3", "-m http.server --bind 127.0.0.1 " & number) With {.WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
-            UI.WaitFor(Function()
-                           Try
-                               Using c As New Sockets.TcpClient("127.0.0.1", number) : Return True : End Using
-                           Catch
-                               Return False
-                           End Try
-                       End Function, 10)
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            server.Kill()
-            server.WaitForExit()
-            Directory.Delete(folder, True)
-        End Sub
-    End Class
 
     Private Shared Sub Remove(folder As String, ParamArray names As String())
         For Each name In names
@@ -93,22 +99,23 @@ Public Class UpdaterTests
 
     <Fact>
     Public Sub AutoUpdate_UnpacksAndRestartsTattooAgent()
+        UI.ResetTrial()
         Using server As New ZipServer
             Dim folder = UI.NewProgramFolder()
             Try
-                File.Copy(Path.Combine(folder, "Host.exe"), Path.Combine(folder, "Tattoo Agent.exe"), True)
-                Dim config = Path.Combine(folder, "Updater.exe.config")
-                File.WriteAllText(config, File.ReadAllText(config).Replace("https://www.obviro.example/Support/TA10.zip", server.Url))
+                server.PointUpdaterAt(folder)
 
                 Dim output = UI.RunHost(folder, "Updater.exe", "/TA10")
 
                 Assert.Contains("DIALOG: Das Programm-Update wurde erfolgreich durchgeführt. Die aktualisierte Anwendung wird nun neu gestartet.", output)
                 Assert.True(File.Exists(Path.Combine(folder, "Neu1.txt")))
                 Assert.True(File.Exists(Path.Combine(folder, "Neu2.txt")))
-                Dim started = Path.Combine(folder, "started.txt")
-                UI.WaitFor(Function() File.Exists(started), 15)
-                Assert.Equal("/ADMIN", File.ReadAllText(started))
+                ' The real Tattoo Agent, started from the program folder, counts its start in the trial.
+                Dim trial = Path.Combine(UI.UserDataFolder, "sevLock", "Tattoo Agent.dat")
+                UI.WaitFor(Function() File.Exists(trial) AndAlso File.ReadAllText(trial).Contains("StartedCount=1"), 30)
+                Assert.Contains("StartedCount=1", File.ReadAllText(trial))
             Finally
+                UI.EndStartedFrom(folder)
                 Directory.Delete(folder, True)
             End Try
         End Using

@@ -23,7 +23,7 @@ Module Host
             File.WriteAllText(Path.Combine(Path.GetDirectoryName(self), "started.txt"), String.Join(" ", args))
             Return
         End If
-        Console.OutputEncoding = Text.Encoding.UTF8
+        Console.OutputEncoding = New Text.UTF8Encoding(False)
         ' The part runs in an application domain of its own, as its own entry assembly with its own
         ' configuration file, so that it sees itself (My.Application.Info) as when started alone.
         Dim part = Path.GetFullPath(args(0))
