@@ -82,6 +82,26 @@ Public Class TattooAgentRequestTests
     End Sub
 
     <Fact>
+    Public Sub PostcodeList_DoubleClickOnARowTakesIt()
+        Dim stillOpen As Boolean
+        UI.Run(Sub(d)
+                   Dim frm = UI.ShowMain(d)
+                   d.OnDialog = Sub(dlg)
+                                    Dim plz = TA.Forms.frm_PLZ
+                                    plz.txt_Suchfeld.Text = "Münster"
+                                    plz.cmd_Suchen.PerformClick()
+                                    plz.lvw_PLZ.Items(0).Selected = True
+                                    UI.Raise(plz.lvw_PLZ, "OnDoubleClick", EventArgs.Empty)
+                                    stillOpen = plz.Visible
+                                End Sub
+                   frm.cmd_PLZ.PerformClick()
+                   Assert.Equal("48143", frm.txt_PLZ.Text)
+                   Assert.Equal("Münster", frm.txt_Ort.Text)
+               End Sub)
+        Assert.False(stillOpen)
+    End Sub
+
+    <Fact>
     Public Sub MailCheck_ReplacesUmlautsAndJudgesTheAddress()
         Dim dialogs = UI.Run(Sub(d)
                                  Dim frm = UI.ShowMain(d)

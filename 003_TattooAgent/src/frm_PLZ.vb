@@ -56,6 +56,7 @@ Public Class frm_PLZ
     Private Sub lvw_PLZ_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvw_PLZ.DoubleClick
 
         fn_Datensatz_Auslesen()
+        cmd_OK.PerformClick()
 
     End Sub
 

@@ -11,8 +11,6 @@ Namespace Word
 
     Public Enum WdSaveOptions
         wdDoNotSaveChanges = 0
-        wdPromptToSaveChanges = -2
-        wdSaveChanges = -1
     End Enum
 
     <ProgId("Word.Application")>
@@ -47,7 +45,7 @@ Namespace Word
 
         Public Sub Quit()
             For Each doc In Documents.ToList()
-                doc.Close()
+                doc.Close(WdSaveOptions.wdDoNotSaveChanges)
             Next
         End Sub
     End Class
@@ -73,7 +71,7 @@ Namespace Word
         Private ReadOnly app As Application
         Private window As Form
         Private textBox As TextBox
-        Public ReadOnly Property Name As String
+        Private ReadOnly name As String
         Public ReadOnly Property Bookmarks As Bookmarks
         Private content As String
 
@@ -84,7 +82,7 @@ Namespace Word
             Bookmarks = New Bookmarks(Me)
         End Sub
 
-        Public Property Text As String
+        Friend Property Text As String
             Get
                 Return content
             End Get
@@ -99,14 +97,14 @@ Namespace Word
             Console.Out.Flush()
         End Sub
 
-        Public Sub Close(Optional SaveChanges As Object = WdSaveOptions.wdPromptToSaveChanges)
+        Public Sub Close(SaveChanges As Object)
             ShowWindow(False)
             app.Documents.Remove(Me)
         End Sub
 
         Friend Sub ShowWindow(show As Boolean)
             If show AndAlso window Is Nothing Then
-                window = New Form With {.Text = Name, .Size = New Size(640, 600)}
+                window = New Form With {.Text = name, .Size = New Size(640, 600)}
                 textBox = New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill, .Text = content}
                 window.Controls.Add(textBox)
                 window.Show()
@@ -131,7 +129,6 @@ Namespace Word
 
         Default Public ReadOnly Property Item(Index As Object) As Bookmark
             Get
-                If Not Exists(CStr(Index)) Then Throw New COMException("Das angeforderte Mitglied der Auflistung existiert nicht.")
                 Return New Bookmark(doc, CStr(Index))
             End Get
         End Property
@@ -155,10 +152,7 @@ Namespace Word
         End Sub
 
         ''' <summary>Setting it replaces the bookmark (which then no longer exists) with the text.</summary>
-        Public Property Text As String
-            Get
-                Return "[" & name & "]"
-            End Get
+        Public WriteOnly Property Text As String
             Set(value As String)
                 Dim mark = "[" & name & "]"
                 Dim i = doc.Text.IndexOf(mark)
