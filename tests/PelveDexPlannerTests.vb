@@ -96,18 +96,25 @@ Public Class PelveDexPlannerTests
     End Sub
 
     <Fact>
-    Public Sub Plan_HorizontalForAustriaWithSchoolHolidays_AndTheChoicesAreKept()
+    Public Sub Plan_HorizontalForAustriaWithSchoolHolidays_ChosenWithTheMouse_AndTheChoicesAreKept()
+        Dim thisYear = Date.Today.Year
         BuildPlan(Sub(frm)
-                      frm.obAustria.Checked = True
-                      frm.obHorizontal.Checked = True
+                      UI.MouseClick(frm.obYear1)
+                      UI.MouseClick(frm.obAustria)
+                      UI.MouseClick(frm.obHorizontal)
                       frm.cbFeiertage.Checked = True
                       frm.cbFerien.Checked = True
                   End Sub,
                   Sub(sheet, frm)
                       ' Row 1 heading, then three rows a month from row 2; column A the month, then a column a day.
+                      Assert.Equal("  Jahresplan " & thisYear, Cell(sheet, 1, 2).Value)
+                      ' Every heading cell (A1:AF1) has the heading's gradient, from background 1 to the theme's colour.
+                      Dim stops = Function(column As Integer) String.Join(",", Cell(sheet, 1, column).Interior.Gradient.ColorStops.Cast(Of XL.ColorStop).Select(Function(s) s.ThemeColor))
+                      Assert.Matches("^1,\d+$", stops(1))
+                      Assert.Equal(Enumerable.Repeat(stops(1), 32), Enumerable.Range(1, 32).Select(stops))
                       Assert.Equal("Januar  ", Cell(sheet, 2, 1).Value)
                       Assert.Equal("Oktober  ", Cell(sheet, 2 + 9 * 3, 1).Value)
-                      Assert.Equal(Format(New Date(Year, 1, 1), "d ddd"), Cell(sheet, 2, 2).Value)
+                      Assert.Equal(Format(New Date(thisYear, 1, 1), "d ddd"), Cell(sheet, 2, 2).Value)
                       Assert.Equal("Nationalfeiertag", Cell(sheet, 2 + 9 * 3 + 1, 27).Value)
                       ' 20 July lies in Austria's summer holidays, 1 October does not.
                       Assert.Equal(Ole(frm.lblHolidaysCell.BackColor), CInt(Cell(sheet, 2 + 6 * 3, 21).Interior.Color))

@@ -189,6 +189,30 @@ Public Class PelveDexTests
     End Sub
 
     <Fact>
+    Public Sub Options_ACountryClickedWithTheMouseStaysChecked()
+        Dim checkedAfterClick As New List(Of String)
+        Dim countries As New List(Of String)
+        UI.Run(Sub(d)
+                   Dim addin = Connect()
+                   d.OnDialog = Sub(f)
+                                    Dim frm = TryCast(f, frmMain)
+                                    If frm Is Nothing Then Return
+                                    UI.InDialog(d, f, Sub()
+                                                       For Each button In {frm.obAustria, frm.obSwiss, frm.obGermany}
+                                                           UI.MouseClick(button)
+                                                           checkedAfterClick.Add(String.Join(",", {frm.obGermany, frm.obAustria, frm.obSwiss}.Where(Function(b) b.Checked).Select(Function(b) b.Name)))
+                                                           countries.Add(GetSetting("DranoNia", "XlJahresplan", "Country"))
+                                                       Next
+                                                   End Sub)
+                                End Sub
+                   addin.rbtnOptions.PerformClick()
+                   addin.Disconnect()
+               End Sub)
+        Assert.Equal({"obAustria", "obSwiss", "obGermany"}, checkedAfterClick)
+        Assert.Equal({"AT", "CH", "DE"}, countries)
+    End Sub
+
+    <Fact>
     Public Sub LicenceDialog_CopiesTheLicenceFileButStaysUnlicensed()
         Dim licence = Path.Combine(UI.NewFolder(), "obvato xl-jahresplan.lic")
         File.WriteAllText(licence, "Lizenz")

@@ -129,6 +129,15 @@ Friend Module UI
         Raise(control, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>Clicks the control with the left mouse button as the mouse does: its button-down and -up messages.</summary>
+    Public Sub MouseClick(control As Control)
+        Dim wndProc = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim where = New IntPtr(control.Width \ 2 Or (control.Height \ 2) << 16)
+        For Each msg In {&H201, &H202} ' WM_LBUTTONDOWN, WM_LBUTTONUP
+            wndProc.Invoke(control, {Message.Create(control.Handle, msg, New IntPtr(If(msg = &H201, 1, 0)), where)})
+        Next
+    End Sub
+
     ''' <summary>Raises a control's event through its On… method, e.g. "OnKeyPress".</summary>
     Public Sub Raise(control As Control, method As String, args As EventArgs)
         control.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})

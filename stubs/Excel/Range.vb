@@ -454,14 +454,11 @@ Namespace Microsoft.Office.Interop.Excel
             End Set
         End Property
 
-        ''' <summary>The gradient of the range's cells (one gradient shared by the range).</summary>
+        ''' <summary>The gradient of the range's cells: the first cell's, which every cell of the range then shares.</summary>
         Public ReadOnly Property Gradient As LinearGradient
             Get
-                Dim shared_ = range.First.Gradient
-                If shared_ Is Nothing Then
-                    shared_ = New LinearGradient
-                    range.ForEachCell(Sub(c) c.Gradient = shared_)
-                End If
+                Dim shared_ = If(range.First.Gradient, New LinearGradient)
+                range.ForEachCell(Sub(c) c.Gradient = shared_)
                 Return shared_
             End Get
         End Property

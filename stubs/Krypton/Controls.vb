@@ -268,9 +268,14 @@ Namespace ComponentFactory.Krypton.Toolkit
             MyBase.OnCheckedChanged(e)
         End Sub
 
+        ''' <summary>
+        ''' A click (mouse or space key) checks the button once: the base class toggles Checked on a
+        ''' click unless AutoCheck is on, and with it on sets Checked = True.
+        ''' </summary>
         Protected Overrides Sub OnClick(e As EventArgs)
-            Checked = True
+            AutoCheck = True
             MyBase.OnClick(e)
+            AutoCheck = False
         End Sub
     End Class
 
