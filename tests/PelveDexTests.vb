@@ -213,27 +213,29 @@ Public Class PelveDexTests
     End Sub
 
     <Fact>
-    Public Sub LicenceDialog_CopiesTheLicenceFileButStaysUnlicensed()
+    Public Sub LicenceDialog_CopiesTheLicenceFileButCannotVerifyIt()
         Dim licence = Path.Combine(UI.NewFolder(), "obvato xl-jahresplan.lic")
         File.WriteAllText(licence, "Lizenz")
         Dim texts As New List(Of String)
-        UI.Run(Sub(d)
-                   d.OnDialog = Sub(f)
-                                    Dim dlg = TryCast(f, frmLicense)
-                                    If dlg Is Nothing Then Return
-                                    UI.InDialog(d, f, Sub()
-                                                       texts.Add(dlg.lblLicense.Text)
-                                                       d.Files.Enqueue(licence)
-                                                       dlg.btnReadLicense.PerformClick()
-                                                       Assert.True(File.Exists(AppDataPath() & "obvato xl-jahresplan.lic"))
-                                                       texts.Add(dlg.lblLicense.Text)
-                                                       UI.Click(dlg.imgFlag_1)
-                                                       texts.Add(dlg.btnDone.Text)
-                                                   End Sub)
-                                End Sub
-                   Connect().Disconnect()
-               End Sub)
+        Dim dialogs = UI.Run(Sub(d)
+                                 d.OnDialog = Sub(f)
+                                                  Dim dlg = TryCast(f, frmLicense)
+                                                  If dlg Is Nothing Then Return
+                                                  UI.InDialog(d, f, Sub()
+                                                                     texts.Add(dlg.lblLicense.Text)
+                                                                     d.Files.Enqueue(licence)
+                                                                     dlg.btnReadLicense.PerformClick()
+                                                                     Assert.True(File.Exists(AppDataPath() & "obvato xl-jahresplan.lic"))
+                                                                     texts.Add(dlg.lblLicense.Text)
+                                                                     UI.Click(dlg.imgFlag_1)
+                                                                     texts.Add(dlg.btnDone.Text)
+                                                                 End Sub)
+                                              End Sub
+                                 Connect().Disconnect()
+                             End Sub)
         Assert.Equal({"Installation", "Installation", "Cancel"}, texts)
+        Assert.Contains("Lizenz kann nicht verifiziert werden!", dialogs.Seen)
+        Assert.Equal(-1, LICInfos.intLicType)
     End Sub
 
 End Class

@@ -32,11 +32,9 @@ Module modXlSlicer
     Public NoTimerCheck As Boolean
 
     Public Declare Function ReadLicFile Lib "DranoNiaSlicer.dll" (ByVal License As Integer, ByVal Path As String) As Byte
-    Private Declare Function OpenLicEngine Lib "DranoNiaSlicer.dll" (ByVal Password As String) As Integer
     Private Declare Function UseLicScrambler Lib "DranoNiaSlicer.dll" (ByVal License As Integer, ByVal Scrambler As Integer) As Boolean
     Private Declare Function GetLicStatus Lib "DranoNiaSlicer.dll" (ByVal License As Integer) As Byte
     Private Declare Function GetLicProperty Lib "DranoNiaSlicer.dll" (ByVal License As Integer, ByVal Key As String, ByVal Buffer As String, ByVal Size As Integer) As Integer
-    Private Declare Function CloseLicEngine Lib "DranoNiaSlicer.dll" (ByVal License As Integer) As Boolean
 
     Function CheckLicenses() As Boolean
 
