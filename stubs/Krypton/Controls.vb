@@ -240,16 +240,12 @@ Namespace ComponentFactory.Krypton.Toolkit
     End Class
 
     ''' <summary>
-    ''' A radio button: once checked, it unchecks its checked siblings (raising their
-    ''' CheckedChanged, while it already reads as checked) and then raises its own, as the toolkit
-    ''' does.
+    ''' A radio button. The base class checks it on a click and, once checked, unchecks its checked
+    ''' siblings (raising their CheckedChanged, while it already reads as checked) before raising
+    ''' its own, as the toolkit does.
     ''' </summary>
     Public Class KryptonRadioButton
         Inherits RadioButton
-
-        Public Sub New()
-            AutoCheck = False
-        End Sub
 
         Public ReadOnly Property Values As New ContentValues(Me)
         Public ReadOnly Property StateCommon As New PaletteState(Me)
@@ -258,25 +254,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Property LabelStyle As LabelStyle
         Public Property PaletteMode As PaletteMode
         Public Property CheckPosition As VisualOrientation
-
-        Protected Overrides Sub OnCheckedChanged(e As EventArgs)
-            If Checked AndAlso Parent IsNot Nothing Then
-                For Each sibling In Parent.Controls.OfType(Of KryptonRadioButton)().Where(Function(r) r IsNot Me AndAlso r.Checked).ToList()
-                    sibling.Checked = False
-                Next
-            End If
-            MyBase.OnCheckedChanged(e)
-        End Sub
-
-        ''' <summary>
-        ''' A click (mouse or space key) checks the button once: the base class toggles Checked on a
-        ''' click unless AutoCheck is on, and with it on sets Checked = True.
-        ''' </summary>
-        Protected Overrides Sub OnClick(e As EventArgs)
-            AutoCheck = True
-            MyBase.OnClick(e)
-            AutoCheck = False
-        End Sub
     End Class
 
     ''' <summary>An entry of a Krypton list or combo box; it shows its ShortText.</summary>
