@@ -33,6 +33,15 @@ Public Class PelveDexTests
         Return addin
     End Function
 
+    ''' <summary>Opens the add-in's options dialog from its ribbon button and runs the steps in it.</summary>
+    Friend Shared Sub InOptions(d As Host.Dialogs, addin As AddinModule, steps As Action(Of frmMain))
+        d.OnDialog = Sub(f)
+                         Dim frm = TryCast(f, frmMain)
+                         If frm IsNot Nothing Then UI.InDialog(d, f, Sub() steps(frm))
+                     End Sub
+        addin.rbtnOptions.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub ThemeColours_ShadeOneIsTheColourAndTheShadesKeepItsHue()
         UI.Run(Sub(d)
@@ -194,18 +203,13 @@ Public Class PelveDexTests
         Dim countries As New List(Of String)
         UI.Run(Sub(d)
                    Dim addin = Connect()
-                   d.OnDialog = Sub(f)
-                                    Dim frm = TryCast(f, frmMain)
-                                    If frm Is Nothing Then Return
-                                    UI.InDialog(d, f, Sub()
-                                                       For Each button In {frm.obAustria, frm.obSwiss, frm.obGermany}
-                                                           UI.MouseClick(button)
-                                                           checkedAfterClick.Add(String.Join(",", {frm.obGermany, frm.obAustria, frm.obSwiss}.Where(Function(b) b.Checked).Select(Function(b) b.Name)))
-                                                           countries.Add(GetSetting("DranoNia", "XlJahresplan", "Country"))
-                                                       Next
-                                                   End Sub)
-                                End Sub
-                   addin.rbtnOptions.PerformClick()
+                   InOptions(d, addin, Sub(frm)
+                                           For Each button In {frm.obAustria, frm.obSwiss, frm.obGermany}
+                                               UI.MouseClick(button)
+                                               checkedAfterClick.Add(String.Join(",", {frm.obGermany, frm.obAustria, frm.obSwiss}.Where(Function(b) b.Checked).Select(Function(b) b.Name)))
+                                               countries.Add(GetSetting("DranoNia", "XlJahresplan", "Country"))
+                                           Next
+                                       End Sub)
                    addin.Disconnect()
                End Sub)
         Assert.Equal({"obAustria", "obSwiss", "obGermany"}, checkedAfterClick)
@@ -237,5 +241,54 @@ Public Class PelveDexTests
         Assert.Contains("Lizenz kann nicht verifiziert werden!", dialogs.Seen)
         Assert.Equal(-1, LICInfos.intLicType)
     End Sub
+
+    <Fact>
+    Public Sub LogButtons_ShowTheLogInNotepadAndTheDataFolderInExplorer()
+        Dim bin = Path.GetFullPath(Path.Combine(UI.ProgramFolder, "..", "..", "bin"))
+        Dim oldPath = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+        Dim started As New List(Of String)
+        Try
+            UI.Run(Sub(d)
+                       Dim addin = Connect()
+                       DoProto = True
+                       addin.rbtnHelp.PerformClick()
+                       InOptions(d, addin, Sub(frm)
+                                               UI.MouseClick(frm.ucCommonOptions.btnLOGNotepad)
+                                               started.Add(EndStartedChild("notepad.exe"))
+                                               UI.MouseClick(frm.ucCommonOptions.btnLOGExplorer)
+                                               started.Add(EndStartedChild("explorer.exe"))
+                                           End Sub)
+                       addin.Disconnect()
+                   End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+        End Try
+        Dim data = AppDataPath()
+        Assert.True(File.Exists(data & "ErrorLOG.txt"))
+        Assert.Equal({Path.Combine(bin, "notepad.exe") & " " & data & "ErrorLOG.txt", Path.Combine(bin, "explorer.exe") & " " & data}, started)
+    End Sub
+
+    ''' <summary>Waits for the program that the test process has started, ends it by its id and gives its command line (program and arguments).</summary>
+    Private Shared Function EndStartedChild(program As String) As String
+        Dim commandLine As String = Nothing
+        UI.WaitFor(Function()
+                       For Each proc In Directory.GetDirectories("/proc").Where(Function(p) Path.GetFileName(p).All(AddressOf Char.IsDigit))
+                           Try
+                               ' /proc/<id>/stat: "id (name) state parent-id ..."
+                               Dim stat = File.ReadAllText(Path.Combine(proc, "stat"))
+                               Dim args = File.ReadAllText(Path.Combine(proc, "cmdline")).TrimEnd(ChrW(0)).Split(ChrW(0))
+                               If CInt(stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1)) <> Process.GetCurrentProcess().Id OrElse
+                                   Not args.Any(Function(a) Path.GetFileName(a) = program) Then Continue For
+                               Process.GetProcessById(CInt(Path.GetFileName(proc))).Kill()
+                               commandLine = String.Join(" ", args.SkipWhile(Function(a) Path.GetFileName(a) <> program))
+                               Return True
+                           Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is ArgumentException
+                           End Try
+                       Next
+                       Return False
+                   End Function, 10)
+        Return commandLine
+    End Function
 
 End Class
