@@ -59,6 +59,7 @@ Public Class PelveDexPlannerTests
                       frm.obVertical.Checked = True
                       frm.cbKWs.Checked = True
                       frm.cbFeiertage.Checked = True
+                      frm.clBaseFont.SelectedItem = "DejaVu Serif"
                   End Sub,
                   Sub(sheet, frm)
                       ' Row 1 heading, row 2 the months, then three rows a day; column = month.
@@ -67,6 +68,8 @@ Public Class PelveDexPlannerTests
                                    Enumerable.Range(1, 12).Select(Function(m) CStr(Cell(sheet, 2, m).Value)))
                       Dim dayCell = Function(day As Date) Cell(sheet, 3 + (day.Day - 1) * 3, day.Month)
                       Assert.Equal(Format(New Date(Year, 1, 1), "d ddd"), dayCell(New Date(Year, 1, 1)).Value)
+                      ' The base font, set on the whole sheet before any cell was written, is that of the day cells.
+                      Assert.Equal({"DejaVu Serif", "10"}, {dayCell(New Date(Year, 1, 1)).Font.Name, CStr(dayCell(New Date(Year, 1, 1)).Font.Size)})
 
                       Dim monday = New Date(Year, 1, 1)
                       Do Until monday.DayOfWeek = DayOfWeek.Monday
@@ -115,6 +118,9 @@ Public Class PelveDexPlannerTests
                       Assert.Equal("Januar  ", Cell(sheet, 2, 1).Value)
                       Assert.Equal("Oktober  ", Cell(sheet, 2 + 9 * 3, 1).Value)
                       Assert.Equal(Format(New Date(thisYear, 1, 1), "d ddd"), Cell(sheet, 2, 2).Value)
+                      ' No base font chosen: the empty name is refused, the cells keep their font and take size 10.
+                      Assert.Equal("", frm.clBaseFont.Text)
+                      Assert.Equal({"Calibri", "10"}, {Cell(sheet, 2, 2).Font.Name, CStr(Cell(sheet, 2, 2).Font.Size)})
                       Assert.Equal("Nationalfeiertag", Cell(sheet, 2 + 9 * 3 + 1, 27).Value)
                       ' 20 July lies in Austria's summer holidays, 1 October does not.
                       Assert.Equal(Ole(frm.lblHolidaysCell.BackColor), CInt(Cell(sheet, 2 + 6 * 3, 21).Interior.Color))
@@ -164,6 +170,9 @@ Public Class PelveDexPlannerTests
             Dim output = UI.RunHost(folder, "PelveDexHost.exe", "", "", "btnDone;rbtnRunAddIn;btnDoIt;!close")
             Assert.Contains("Vorschau!A2" & vbTab & "Januar" & vbTab, output)
             Assert.Contains("Vorschau!A3" & vbTab & Format(New Date(Year, 1, 1), "d ddd") & vbTab, output)
+            ' A line a sheet, and a cell's font after its fill and bold.
+            Assert.Contains("Vorschau" & vbTab & "Blatt 1" & vbTab & "Register -" & vbLf, output)
+            Assert.Matches("Vorschau!A2\tJanuar\t#[0-9A-F]{6}\tfett\tCalibri 12 #000000\n", output)
         Finally
             Directory.Delete(folder, True)
         End Try

@@ -5,7 +5,8 @@ Imports Microsoft.Office.Interop.Excel
 ''' (stand-in) Excel application with one empty workbook, loads PelveDex.AddinModule into it, shows
 ''' the module's ribbon buttons in a small window (a click presses the button), and when that
 ''' window is closed unloads the module and writes every sheet of the workbook to standard output:
-''' one line a cell with a value (address, value, fill, bold).
+''' one line a sheet (name, position, tab colour) and one line a cell with a value (address,
+''' value, fill, bold, font, and the cell's note, if any).
 ''' </summary>
 Module PelveDexHost
 
@@ -31,10 +32,15 @@ Module PelveDexHost
 
         addin.Disconnect()
         For Each book As Workbook In excel.Workbooks
+            Dim position = 0
             For Each sheet As Worksheet In book.Sheets
+                position += 1
+                Console.WriteLine(sheet.Name & vbTab & "Blatt " & position & vbTab & "Register " & If(TypeOf sheet.Tab.Color Is Boolean, "-", Html(sheet.Tab.Color)))
                 For Each cell As Range In sheet.UsedRange
                     If cell.Value Is Nothing OrElse CStr(cell.Value) = "" Then Continue For
-                    Console.WriteLine(sheet.Name & "!" & cell.Address & vbTab & CStr(cell.Value).Replace(vbLf, " ") & vbTab & Fill(cell) & vbTab & If(CBool(cell.Font.Bold), "fett", "normal"))
+                    Console.WriteLine(sheet.Name & "!" & cell.Address & vbTab & CStr(cell.Value).Replace(vbLf, " ") & vbTab & Fill(cell) & vbTab & If(CBool(cell.Font.Bold), "fett", "normal") &
+                                      vbTab & cell.Font.Name & " " & CStr(cell.Font.Size) & If(CBool(cell.Font.Italic), " kursiv", "") & If(CBool(cell.Font.Underline), " unterstrichen", "") & " " & Html(cell.Font.Color) &
+                                      If(cell.Comment Is Nothing, "", vbTab & "Notiz: " & cell.Comment.Text().Replace(vbLf, " ")))
                 Next
             Next
         Next
@@ -48,8 +54,14 @@ Module PelveDexHost
             Case XlPattern.xlPatternLinearGradient
                 Return "Verlauf " & String.Join("-", cell.Interior.Gradient.ColorStops.Cast(Of ColorStop).Select(Function(s) "Design" & s.ThemeColor))
             Case Else
-                Return ColorTranslator.ToHtml(ColorTranslator.FromOle(CInt(cell.Interior.Color)))
+                Return Html(cell.Interior.Color)
         End Select
+    End Function
+
+    ''' <summary>An OLE colour as #RRGGBB.</summary>
+    Private Function Html(oleColor As Object) As String
+        Dim c = ColorTranslator.FromOle(CInt(oleColor))
+        Return "#" & c.R.ToString("X2") & c.G.ToString("X2") & c.B.ToString("X2")
     End Function
 
 End Module

@@ -262,6 +262,8 @@ Namespace Microsoft.Office.Interop.Excel
         Friend ReadOnly RowHeights As New Dictionary(Of Integer, Double)
         Friend ReadOnly ColumnWidths As New Dictionary(Of Integer, Double)
         Friend Selection As Range
+        ''' <summary>What a new cell starts with: the sheet's default font, which a font name or size set on the whole sheet changes.</summary>
+        Friend ReadOnly Blank As New CellData
 
         Friend Sub New(book As Workbook, name As String)
             Parent = book
@@ -339,7 +341,7 @@ Namespace Microsoft.Office.Interop.Excel
             Dim key = Tuple.Create(row, column)
             Dim data As CellData = Nothing
             If Not Cells_.TryGetValue(key, data) AndAlso create Then
-                data = New CellData
+                data = New CellData With {.FontName = Blank.FontName, .FontSize = Blank.FontSize}
                 Cells_(key) = data
             End If
             Return data

@@ -84,7 +84,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>The cells of the range that hold anything, row by row (all of them for a small range).</summary>
         Friend Function CellKeys(Optional onlyUsed As Boolean = False) As IEnumerable(Of Tuple(Of Integer, Integer))
-            If onlyUsed OrElse Count > 100000 Then
+            If onlyUsed OrElse CLng(LastRow - Row + 1) * (LastColumn - Column + 1) > 100000 Then
                 Return Worksheet.Cells_.Keys.Where(Function(k) k.Item1 >= Row AndAlso k.Item1 <= LastRow AndAlso k.Item2 >= Column AndAlso k.Item2 <= LastColumn).
                     OrderBy(Function(k) k.Item1).ThenBy(Function(k) k.Item2).ToList()
             End If
@@ -100,7 +100,14 @@ Namespace Microsoft.Office.Interop.Excel
 
         Friend ReadOnly Property First As CellData
             Get
-                Return If(Worksheet.Cell(Row, Column, False), New CellData)
+                Return If(Worksheet.Cell(Row, Column, False), Worksheet.Blank)
+            End Get
+        End Property
+
+        ''' <summary>The range covers the whole sheet (Cells).</summary>
+        Friend ReadOnly Property IsWholeSheet As Boolean
+            Get
+                Return Row = 1 AndAlso Column = 1 AndAlso LastRow = 1048576 AndAlso LastColumn = 16384
             End Get
         End Property
 
@@ -276,7 +283,9 @@ Namespace Microsoft.Office.Interop.Excel
                 Return range.First.FontName
             End Get
             Set(value As Object)
+                If CStr(value) = "" Then Throw New ArgumentException("Die Name-Eigenschaft des Font-Objektes kann nicht festgelegt werden.")
                 range.ForEachCell(Sub(c) c.FontName = CStr(value))
+                If range.IsWholeSheet Then range.Worksheet.Blank.FontName = CStr(value)
             End Set
         End Property
 
@@ -287,6 +296,7 @@ Namespace Microsoft.Office.Interop.Excel
             Set(value As Object)
                 If CDbl(value) <= 0 Then Throw New ArgumentException("Die Size-Eigenschaft des Font-Objektes kann nicht festgelegt werden.")
                 range.ForEachCell(Sub(c) c.FontSize = CDbl(value))
+                If range.IsWholeSheet Then range.Worksheet.Blank.FontSize = CDbl(value)
             End Set
         End Property
 
