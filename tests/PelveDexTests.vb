@@ -33,13 +33,18 @@ Public Class PelveDexTests
         Return addin
     End Function
 
-    ''' <summary>Opens the add-in's options dialog from its ribbon button and runs the steps in it.</summary>
-    Friend Shared Sub InOptions(d As Host.Dialogs, addin As AddinModule, steps As Action(Of frmMain))
-        d.OnDialog = Sub(f)
-                         Dim frm = TryCast(f, frmMain)
-                         If frm IsNot Nothing Then UI.InDialog(d, f, Sub() steps(frm))
-                     End Sub
-        addin.rbtnOptions.PerformClick()
+    ''' <summary>Loads the add-in, lets first do its part, opens the options dialog from the ribbon button and runs the steps in it.</summary>
+    Friend Shared Sub InOptions(steps As Action(Of frmMain), Optional first As Action(Of AddinModule) = Nothing)
+        UI.Run(Sub(d)
+                   Dim addin = Connect()
+                   first?.Invoke(addin)
+                   d.OnDialog = Sub(f)
+                                    Dim frm = TryCast(f, frmMain)
+                                    If frm IsNot Nothing Then UI.InDialog(d, f, Sub() steps(frm))
+                                End Sub
+                   addin.rbtnOptions.PerformClick()
+                   addin.Disconnect()
+               End Sub)
     End Sub
 
     <Fact>
@@ -201,19 +206,44 @@ Public Class PelveDexTests
     Public Sub Options_ACountryClickedWithTheMouseStaysChecked()
         Dim checkedAfterClick As New List(Of String)
         Dim countries As New List(Of String)
-        UI.Run(Sub(d)
-                   Dim addin = Connect()
-                   InOptions(d, addin, Sub(frm)
-                                           For Each button In {frm.obAustria, frm.obSwiss, frm.obGermany}
-                                               UI.MouseClick(button)
-                                               checkedAfterClick.Add(String.Join(",", {frm.obGermany, frm.obAustria, frm.obSwiss}.Where(Function(b) b.Checked).Select(Function(b) b.Name)))
-                                               countries.Add(GetSetting("DranoNia", "XlJahresplan", "Country"))
-                                           Next
-                                       End Sub)
-                   addin.Disconnect()
-               End Sub)
+        InOptions(Sub(frm)
+                      For Each button In {frm.obAustria, frm.obSwiss, frm.obGermany}
+                          UI.MouseClick(button)
+                          checkedAfterClick.Add(String.Join(",", {frm.obGermany, frm.obAustria, frm.obSwiss}.Where(Function(b) b.Checked).Select(Function(b) b.Name)))
+                          countries.Add(GetSetting("DranoNia", "XlJahresplan", "Country"))
+                      Next
+                  End Sub)
         Assert.Equal({"obAustria", "obSwiss", "obGermany"}, checkedAfterClick)
         Assert.Equal({"AT", "CH", "DE"}, countries)
+    End Sub
+
+    <Fact>
+    Public Sub Options_NextGradientButtonTurnsTheAngleBy45AndShowsIt()
+        Dim angles As New List(Of String)
+        InOptions(Sub(frm)
+                      ' The stand-in shows the list's button specs as buttons inside it: "<", the angle, ">".
+                      Dim buttons = frm.ucCommonOptions.clGradients.Controls.OfType(Of Button)()
+                      Dim angle = buttons.Single(Function(b) b.Text <> "<" AndAlso b.Text <> ">")
+                      angles.Add(angle.Text)
+                      UI.MouseClick(buttons.Single(Function(b) b.Text = ">"))
+                      angles.Add(GetSetting("DranoNia", "XlJahresplan", "GradientAngle"))
+                      angles.Add(angle.Text)
+                  End Sub)
+        Assert.Equal({"-135", "-90", "-90"}, angles)
+    End Sub
+
+    <Fact>
+    Public Sub Dialog_TransparentButtonTogglesTheOpacity()
+        Dim opacities As New List(Of Double)
+        InOptions(Sub(frm)
+                      ' The dialog's one button spec, shown by the stand-in at the form's top right.
+                      Dim transparent = frm.Controls.OfType(Of Button)().Single()
+                      For i = 1 To 2
+                          UI.MouseClick(transparent)
+                          opacities.Add(frm.Opacity)
+                      Next
+                  End Sub)
+        Assert.Equal({0.25, 1.0}, opacities)
     End Sub
 
     <Fact>
@@ -249,18 +279,17 @@ Public Class PelveDexTests
         Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
         Dim started As New List(Of String)
         Try
-            UI.Run(Sub(d)
-                       Dim addin = Connect()
-                       DoProto = True
-                       addin.rbtnHelp.PerformClick()
-                       InOptions(d, addin, Sub(frm)
-                                               UI.MouseClick(frm.ucCommonOptions.btnLOGNotepad)
-                                               started.Add(EndStartedChild("notepad.exe"))
-                                               UI.MouseClick(frm.ucCommonOptions.btnLOGExplorer)
-                                               started.Add(EndStartedChild("explorer.exe"))
-                                           End Sub)
-                       addin.Disconnect()
-                   End Sub)
+            ' With logging on, the help button writes the log.
+            InOptions(Sub(frm)
+                          UI.MouseClick(frm.ucCommonOptions.btnLOGNotepad)
+                          started.Add(EndStartedChild("notepad.exe"))
+                          UI.MouseClick(frm.ucCommonOptions.btnLOGExplorer)
+                          started.Add(EndStartedChild("explorer.exe"))
+                      End Sub,
+                      Sub(addin)
+                          DoProto = True
+                          addin.rbtnHelp.PerformClick()
+                      End Sub)
         Finally
             Environment.SetEnvironmentVariable("PATH", oldPath)
         End Try

@@ -43,26 +43,91 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Property
     End Class
 
-    ''' <summary>A button spec: a small button of a form, page or combo box, raising Click.</summary>
+    ''' <summary>
+    ''' A button spec: a small button of a form, page or combo box, raising Click. Once added to its
+    ''' owner's ButtonSpecs it shows as a plain button there, with its text, else its image, else the
+    ''' arrow of its type.
+    ''' </summary>
     Public Class ButtonSpec
         Inherits Component
         Public Event Click As EventHandler
+        Private textValue As String, imageValue As Image, typeValue As PaletteButtonSpecStyle, shown As Boolean = True
 
-        Public Property Text As String
+        ''' <summary>The button that shows the spec on its owner.</summary>
+        Friend ReadOnly Button As New SpecButton With {.Margin = Padding.Empty, .TabStop = False}
+
+        Public Sub New()
+            AddHandler Button.Click, Sub() PerformClick()
+        End Sub
+
         Public Property ExtraText As String
-        Public Property Image As Image
         Public Property UniqueName As String
         Public Property Style As PaletteButtonStyle
-        Public Property Type As PaletteButtonSpecStyle
         Public Property Edge As PaletteRelativeAlign
         Public Property ToolTipTitle As String
         Public Property ToolTipBody As String
         Public Property ToolTipStyle As LabelStyle
-        Public Property Visible As Boolean = True
         Public Property Checked As ButtonCheckState
+
+        Public Property Text As String
+            Get
+                Return textValue
+            End Get
+            Set(value As String)
+                textValue = value
+                ShowContent()
+            End Set
+        End Property
+
+        Public Property Image As Image
+            Get
+                Return imageValue
+            End Get
+            Set(value As Image)
+                imageValue = value
+                ShowContent()
+            End Set
+        End Property
+
+        Public Property Type As PaletteButtonSpecStyle
+            Get
+                Return typeValue
+            End Get
+            Set(value As PaletteButtonSpecStyle)
+                typeValue = value
+                ShowContent()
+            End Set
+        End Property
+
+        Public Property Visible As Boolean
+            Get
+                Return shown
+            End Get
+            Set(value As Boolean)
+                shown = value
+                Button.Visible = value
+            End Set
+        End Property
+
+        Private Sub ShowContent()
+            Dim arrow = If(typeValue = PaletteButtonSpecStyle.ArrowLeft, "<", If(typeValue = PaletteButtonSpecStyle.ArrowRight, ">", ""))
+            Button.Image = If(String.IsNullOrEmpty(textValue), imageValue, Nothing)
+            Button.Text = If(Not String.IsNullOrEmpty(textValue), textValue, If(imageValue Is Nothing, arrow, ""))
+        End Sub
 
         Public Sub PerformClick()
             RaiseEvent Click(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+    ''' <summary>A plain button that draws its face itself: Mono's leaves out the text below a height of 23.</summary>
+    Friend Class SpecButton
+        Inherits Button
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            ControlPaint.DrawButton(e.Graphics, ClientRectangle, ButtonState.Normal)
+            If Image IsNot Nothing Then e.Graphics.DrawImage(Image, (Width - Image.Width) \ 2, (Height - Image.Height) \ 2)
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
         End Sub
     End Class
 
@@ -70,15 +135,48 @@ Namespace ComponentFactory.Krypton.Toolkit
         Inherits ButtonSpec
     End Class
 
+    ''' <summary>
+    ''' The button specs of a form, page or combo box. Their buttons stand in a row at the owner's
+    ''' top right, in the order added, above its other controls; in a combo box, inside the box
+    ''' left of its drop-down arrow.
+    ''' </summary>
     Public Class ButtonSpecCollection
         Inherits List(Of ButtonSpec)
+        Private ReadOnly owner As Control
+
+        Friend Sub New(owner As Control)
+            Me.owner = owner
+            AddHandler owner.SizeChanged, Sub() Arrange()
+        End Sub
+
+        Public Shadows Sub AddRange(specs As IEnumerable(Of ButtonSpec))
+            For Each spec In specs
+                Add(spec)
+                owner.Controls.Add(spec.Button)
+                spec.Button.BringToFront()
+                AddHandler spec.Button.TextChanged, Sub() Arrange()
+            Next
+            Arrange()
+        End Sub
+
+        Private Sub Arrange()
+            Dim inBox = TypeOf owner Is ComboBox
+            Dim height = If(inBox, owner.ClientSize.Height - 4, 22)
+            Dim right = owner.ClientSize.Width - If(inBox, SystemInformation.VerticalScrollBarWidth + 2, 2)
+            For i = Count - 1 To 0 Step -1
+                Dim button = Item(i).Button
+                button.Size = New Size(Math.Max(height, TextRenderer.MeasureText(button.Text, button.Font).Width + 8), height)
+                right -= button.Width
+                button.Location = New Point(right, 2)
+            Next
+        End Sub
     End Class
 
     Public Class KryptonForm
         Inherits Form
         Private paletteChoice As PaletteMode = PaletteMode.Global
 
-        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection
+        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection(Me)
         Public ReadOnly Property StateCommon As New PaletteState(Me)
         Public Property TextExtra As String
         Public Property AllowButtonSpecToolTips As Boolean
@@ -183,7 +281,7 @@ Namespace ComponentFactory.Krypton.Toolkit
 
     Public Class KryptonHeaderGroup
         Inherits KryptonGroupBox
-        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection
+        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection(Me)
     End Class
 
     Public Class KryptonButton
@@ -286,7 +384,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
-        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection
+        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection(Me)
         Public ReadOnly Property StateCommon As New PaletteState(Me)
         Public ReadOnly Property StateNormal As New PaletteState(Me)
         Public ReadOnly Property StateActive As New PaletteState(Me)
@@ -319,7 +417,7 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Class KryptonTextBox
         Inherits TextBox
 
-        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection
+        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection(Me)
         Public ReadOnly Property StateCommon As New PaletteState(Me)
         Public ReadOnly Property StateNormal As New PaletteState(Me)
         Public ReadOnly Property StateActive As New PaletteState(Me)

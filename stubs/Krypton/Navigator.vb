@@ -30,7 +30,7 @@ Namespace ComponentFactory.Krypton.Navigator
         Private small As Image
         Private shown As Boolean = True
 
-        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection
+        Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection(Me)
         Public ReadOnly Property StateCommon As New PaletteState(Me)
         Public ReadOnly Property StateNormal As New PaletteState(Me)
         Public Property TextTitle As String
