@@ -54,7 +54,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         Private textValue As String, imageValue As Image, typeValue As PaletteButtonSpecStyle, shown As Boolean = True
 
         ''' <summary>The button that shows the spec on its owner.</summary>
-        Friend ReadOnly Button As New SpecButton With {.Margin = Padding.Empty, .TabStop = False}
+        Friend ReadOnly Button As New SpecButton With {.TabStop = False}
 
         Public Sub New()
             AddHandler Button.Click, Sub() PerformClick()
