@@ -300,24 +300,14 @@ Public Class PelveDexTests
 
     ''' <summary>Waits for the program that the test process has started, ends it by its id and gives its command line (program and arguments).</summary>
     Private Shared Function EndStartedChild(program As String) As String
-        Dim commandLine As String = Nothing
+        Dim child As (Id As Integer, ParentId As Integer, Args As String()) = Nothing
         UI.WaitFor(Function()
-                       For Each proc In Directory.GetDirectories("/proc").Where(Function(p) Path.GetFileName(p).All(AddressOf Char.IsDigit))
-                           Try
-                               ' /proc/<id>/stat: "id (name) state parent-id ..."
-                               Dim stat = File.ReadAllText(Path.Combine(proc, "stat"))
-                               Dim args = File.ReadAllText(Path.Combine(proc, "cmdline")).TrimEnd(ChrW(0)).Split(ChrW(0))
-                               If CInt(stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1)) <> Process.GetCurrentProcess().Id OrElse
-                                   Not args.Any(Function(a) Path.GetFileName(a) = program) Then Continue For
-                               Process.GetProcessById(CInt(Path.GetFileName(proc))).Kill()
-                               commandLine = String.Join(" ", args.SkipWhile(Function(a) Path.GetFileName(a) <> program))
-                               Return True
-                           Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is ArgumentException
-                           End Try
-                       Next
-                       Return False
+                       child = UI.Processes().FirstOrDefault(Function(p) p.ParentId = Process.GetCurrentProcess().Id AndAlso p.Args.Any(Function(a) Path.GetFileName(a) = program))
+                       Return child.Args IsNot Nothing
                    End Function, 10)
-        Return commandLine
+        If child.Args Is Nothing Then Return Nothing
+        UI.EndProcess(child.Id)
+        Return String.Join(" ", child.Args.SkipWhile(Function(a) Path.GetFileName(a) <> program))
     End Function
 
 End Class

@@ -194,13 +194,33 @@ Friend Module UI
         End Try
     End Sub
 
+    ''' <summary>The running processes as /proc shows them: id, parent's id, command line (program and arguments).</summary>
+    Public Iterator Function Processes() As IEnumerable(Of (Id As Integer, ParentId As Integer, Args As String()))
+        For Each proc In Directory.GetDirectories("/proc").Where(Function(d) Path.GetFileName(d).All(AddressOf Char.IsDigit))
+            Dim stat, commandLine As String
+            Try
+                stat = File.ReadAllText(Path.Combine(proc, "stat"))
+                commandLine = File.ReadAllText(Path.Combine(proc, "cmdline"))
+            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                Continue For
+            End Try
+            ' stat: "id (name) state parent-id ..."; cmdline: the arguments, each ended by a NUL.
+            Yield (CInt(Path.GetFileName(proc)), CInt(stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1)), commandLine.TrimEnd(ChrW(0)).Split(ChrW(0)))
+        Next
+    End Function
+
+    ''' <summary>Ends a process by its id, if it still runs.</summary>
+    Public Sub EndProcess(id As Integer)
+        Try
+            Process.GetProcessById(id).Kill()
+        Catch ex As ArgumentException
+        End Try
+    End Sub
+
     ''' <summary>Ends, by their process ids, the programs that run from the given folder.</summary>
     Public Sub EndStartedFrom(folder As String)
-        For Each proc In Directory.GetDirectories("/proc").Where(Function(d) Path.GetFileName(d).All(AddressOf Char.IsDigit))
-            Try
-                If File.ReadAllText(Path.Combine(proc, "cmdline")).Contains(folder & "/") Then Process.GetProcessById(CInt(Path.GetFileName(proc))).Kill()
-            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is ArgumentException
-            End Try
+        For Each proc In Processes().Where(Function(p) p.Args.Any(Function(a) a.Contains(folder & "/")))
+            EndProcess(proc.Id)
         Next
     End Sub
 
