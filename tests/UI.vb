@@ -197,15 +197,16 @@ Friend Module UI
     ''' <summary>The running processes as /proc shows them: id, parent's id, command line (program and arguments).</summary>
     Public Iterator Function Processes() As IEnumerable(Of (Id As Integer, ParentId As Integer, Args As String()))
         For Each proc In Directory.GetDirectories("/proc").Where(Function(d) Path.GetFileName(d).All(AddressOf Char.IsDigit))
-            Dim stat, commandLine As String
+            Dim parentId As Integer, args As String()
             Try
-                stat = File.ReadAllText(Path.Combine(proc, "stat"))
-                commandLine = File.ReadAllText(Path.Combine(proc, "cmdline"))
-            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                ' stat: "id (name) state parent-id ..."; cmdline: the arguments, each ended by a NUL.
+                Dim stat = File.ReadAllText(Path.Combine(proc, "stat"))
+                parentId = CInt(stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1))
+                args = File.ReadAllText(Path.Combine(proc, "cmdline")).TrimEnd(ChrW(0)).Split(ChrW(0))
+            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is ArgumentException
                 Continue For
             End Try
-            ' stat: "id (name) state parent-id ..."; cmdline: the arguments, each ended by a NUL.
-            Yield (CInt(Path.GetFileName(proc)), CInt(stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1)), commandLine.TrimEnd(ChrW(0)).Split(ChrW(0)))
+            Yield (CInt(Path.GetFileName(proc)), parentId, args)
         Next
     End Function
 
