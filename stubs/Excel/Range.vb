@@ -76,12 +76,6 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return (LastRow - Row + 1) * (LastColumn - Column + 1)
-            End Get
-        End Property
-
         ''' <summary>The cells of the range that hold anything, row by row (all of them for a small range).</summary>
         Friend Function CellKeys(Optional onlyUsed As Boolean = False) As IEnumerable(Of Tuple(Of Integer, Integer))
             If onlyUsed OrElse CLng(LastRow - Row + 1) * (LastColumn - Column + 1) > 100000 Then
