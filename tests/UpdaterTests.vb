@@ -80,6 +80,15 @@ Public Class UpdaterTests
                            Assert.Equal("Inhalt Neu2.txt", File.ReadAllText(Path.Combine(UI.ProgramFolder, "Neu2.txt")))
                            Assert.Matches("^\d+ KB von \d+ KB$", frm.lbl_Progress.Text)
                            Assert.True(frm.cmd_Update.Enabled)
+
+                           ' A download that fails is reported, and no archive at the path is unpacked.
+                           File.Delete(Path.Combine(UI.ProgramFolder, "Neu1.txt"))
+                           Updater.My.MySettings.Default("Update_URL") = server.Url.Replace("TA10.zip", "Fehlt.zip")
+                           frm.cmd_Update.PerformClick()
+                           UI.WaitFor(Function() dialogs.Seen.Count > 1)
+                           Assert.StartsWith("Fehler!" & vbCrLf, dialogs.Seen(1))
+                           Assert.False(File.Exists(Path.Combine(UI.ProgramFolder, "Neu1.txt")))
+                           Assert.True(frm.cmd_Update.Enabled)
                        End Sub)
             Finally
                 Remove(UI.ProgramFolder, "Neu1.txt", "Neu2.txt", "TA10.zip")

@@ -131,12 +131,17 @@ Public Class frm_Main
     Private Sub httpClient_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) _
     Handles httpClient.DownloadFileCompleted
 
-        fn_Entpacken()
-
-        If bl_AUTO_Mode = True Then
-            tmr_Start.Enabled = True
+        ' A failed download is reported, and whatever lies at the path is not unpacked.
+        If e.Error IsNot Nothing Then
+            MsgBox("Fehler!" & ControlChars.NewLine & e.Error.Message, MsgBoxStyle.Exclamation)
         Else
-            MsgBox("Das Programm-Update wurde erfolgreich abgeschlossen.", MsgBoxStyle.Information, "Programm-Update")
+            fn_Entpacken()
+
+            If bl_AUTO_Mode = True Then
+                tmr_Start.Enabled = True
+            Else
+                MsgBox("Das Programm-Update wurde erfolgreich abgeschlossen.", MsgBoxStyle.Information, "Programm-Update")
+            End If
         End If
 
         prg_Fortschritt.Visible = False
