@@ -49,6 +49,11 @@ Public Class TattooAgentAdminTests
                     Dim dialogs = RunMail(Sub(mail, d)
                                               Assert.Equal("ben@tattoo-beispiel.example, kunde@example.de", mail.txt_Empfänger.Text)
                                               Assert.Equal("studio@tattoo-beispiel.example", mail.txt_Absender.Text)
+                                              ' The hidden mailto button: the recipient list passes the check (Mono can't hand the link to the desktop: README).
+                                              Try
+                                                  UI.Click(mail.cmd_Oeffnen)
+                                              Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is ComponentModel.Win32Exception
+                                              End Try
                                               mail.txt_Schreiben.Text = "Guten Tag, anbei das Motiv."
                                               d.Files.Enqueue(attachment)
                                               mail.cmd_Mail.PerformClick()
@@ -57,6 +62,7 @@ Public Class TattooAgentAdminTests
                                               mail.cmd_Einstellungen.PerformClick()
                                           End Sub)
                     Assert.Equal({"Ihre E-Mail wurde erfolgreich versendet."}, dialogs.Seen.Where(Function(s) s.StartsWith("Ihre")))
+                    Assert.DoesNotContain(dialogs.Seen, Function(s) s.StartsWith("Bitte überprüfen"))
                     Assert.Contains(dialogs.Seen, Function(s) s.Contains("Studio-Einstellungen") OrElse s = TA.Forms.frm_Config.Text)
                 End Sub)
             Assert.Contains("studio@tattoo-beispiel.example", server.Sender)
@@ -78,14 +84,19 @@ Public Class TattooAgentAdminTests
         WithSmtpPort(port,
             Sub()
                 Dim dialogs = RunMail(Sub(mail, d)
+                                          Dim recipients = mail.txt_Empfänger.Text
+                                          mail.txt_Empfänger.Text = recipients & ", kunde@"
+                                          UI.Click(mail.cmd_Oeffnen)
+                                          mail.txt_Empfänger.Text = recipients
                                           mail.txt_Pfad.Text = attachment & ".weg"
                                           mail.cmd_Mail.PerformClick()
                                           Assert.Equal("", mail.txt_Pfad.Text)
                                           mail.txt_Pfad.Text = attachment
                                           mail.cmd_Mail.PerformClick()
                                       End Sub)
-                Assert.Equal("Der ausgewählte Anhang ist leider nicht vorhanden!", dialogs.Seen(1))
-                Assert.StartsWith("Fehler: ", dialogs.Seen(2))
+                Assert.Equal("Bitte überprüfen Sie Ihre E-Mail Adresse." & vbCr & "Die eingegebene E-Mail Adresse ist noicht korrekt", dialogs.Seen(1))
+                Assert.Equal("Der ausgewählte Anhang ist leider nicht vorhanden!", dialogs.Seen(2))
+                Assert.StartsWith("Fehler: ", dialogs.Seen(3))
             End Sub)
     End Sub
 
@@ -96,10 +107,15 @@ Public Class TattooAgentAdminTests
         Dim saved = Path.Combine(folder, "Gespeichert.sdc")
         File.WriteAllLines(other, Enumerable.Range(1, 35).Select(Function(i) "Wert " & i))
         Dim opened As String = Nothing
+        Dim reopened As String() = Nothing
         UI.Run(Sub(d)
                    Dim frm = UI.ShowMain(d)
                    d.OnDialog = Sub(f)
                                     If TypeOf f IsNot frm_Config Then Return
+                                    If opened IsNot Nothing Then
+                                        UI.InDialog(d, f, Sub() reopened = {CType(f, frm_Config).txt_Studio.Text, CType(f, frm_Config).txt_SMTP.Text})
+                                        Return
+                                    End If
                                     UI.InDialog(d, f, Sub()
                                                                  Dim cfg = CType(f, frm_Config)
                                                                  opened = cfg.txt_Studio.Text
@@ -119,14 +135,46 @@ Public Class TattooAgentAdminTests
                                 End Sub
                    UI.Click(frm.cmd_Config)
                    Assert.Equal("Haben Sie in den vergangen 2 Tagen Antibiotika genommen?", frm.lbl_Frage_01.Text)
+                   ' Opened again, the dialog shows Main.sdc once more, its mail server too.
+                   UI.Click(frm.cmd_Config)
                End Sub)
         Assert.Equal("Tattoo Studio Beispiel", opened)
+        Assert.Equal({"Tattoo Studio Beispiel", "localhost"}, reopened)
         Dim lines = File.ReadAllLines(saved)
         Assert.Equal(35, lines.Length)
         Assert.Equal({"Studio Neu", "Wert 2"}, lines.Take(2))
         Assert.Equal("Sind Sie schwanger?", lines(30))
         Assert.Equal({"Wert 32", "Wert 33", "Wert 34", "Wert 35"}, lines.Skip(31))
         Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub StudioSettings_WithoutMainSdc_TheChosenFileGivesQuestionsAndMailServer()
+        Dim sdc = Path.Combine(UI.ProgramFolder, "Main.sdc")
+        Dim folder = UI.NewFolder()
+        Dim first = Path.Combine(folder, "Erste.sdc"), second = Path.Combine(folder, "Zweite.sdc")
+        File.WriteAllLines(first, Enumerable.Range(1, 35).Select(Function(i) "Wert " & i))
+        File.WriteAllLines(second, Enumerable.Range(1, 35).Select(Function(i) "Neu " & i))
+        File.Move(sdc, sdc & ".weg")
+        Dim texts As New List(Of String)
+        Try
+            UI.Run(Sub(d)
+                       ' The start and then the settings dialog each say Main.sdc is missing and let the user pick a file.
+                       d.Files.Enqueue(first)
+                       Dim frm = TA.Forms.frm_Main
+                       frm.Show()
+                       texts.AddRange({frm.lbl_Frage_01.Text, TA.Forms.frm_Config.txt_SMTP.Text})
+                       d.Files.Enqueue(second)
+                       d.OnDialog = Sub(f)
+                                        If TypeOf f Is frm_Config Then UI.InDialog(d, f, Sub() texts.AddRange({frm.lbl_Frage_01.Text, CType(f, frm_Config).txt_SMTP.Text}))
+                                    End Sub
+                       UI.Click(frm.cmd_Config)
+                   End Sub)
+        Finally
+            File.Move(sdc & ".weg", sdc)
+            Directory.Delete(folder, True)
+        End Try
+        Assert.Equal({"Wert 19", "Wert 32", "Neu 19", "Neu 32"}, texts)
     End Sub
 
     <Fact>

@@ -69,6 +69,11 @@ Public Class frm_Config
             frm_Main.lbl_Frage_12.Text = txt_Frage_12.Text
             frm_Main.lbl_Frage_13.Text = txt_Frage_13.Text
 
+            txt_SMTP.Text = rdr.ReadLine
+            txt_Port.Text = rdr.ReadLine
+            txt_User.Text = rdr.ReadLine
+            txt_Paßwort.Text = rdr.ReadLine
+
             'Stream wieder freigeben und dateihandle schließen
             rdr.Close()
         Else
@@ -117,6 +122,26 @@ Public Class frm_Config
                         txt_Frage_11.Text = rdr.ReadLine
                         txt_Frage_12.Text = rdr.ReadLine
                         txt_Frage_13.Text = rdr.ReadLine
+
+                        'Gesundheitsfragen ins Hauptfenster übertragen
+                        frm_Main.lbl_Frage_01.Text = txt_Frage_01.Text
+                        frm_Main.lbl_Frage_02.Text = txt_Frage_02.Text
+                        frm_Main.lbl_Frage_03.Text = txt_Frage_03.Text
+                        frm_Main.lbl_Frage_04.Text = txt_Frage_04.Text
+                        frm_Main.lbl_Frage_05.Text = txt_Frage_05.Text
+                        frm_Main.lbl_Frage_06.Text = txt_Frage_06.Text
+                        frm_Main.lbl_Frage_07.Text = txt_Frage_07.Text
+                        frm_Main.lbl_Frage_08.Text = txt_Frage_08.Text
+                        frm_Main.lbl_Frage_09.Text = txt_Frage_09.Text
+                        frm_Main.lbl_Frage_10.Text = txt_Frage_10.Text
+                        frm_Main.lbl_Frage_11.Text = txt_Frage_11.Text
+                        frm_Main.lbl_Frage_12.Text = txt_Frage_12.Text
+                        frm_Main.lbl_Frage_13.Text = txt_Frage_13.Text
+
+                        txt_SMTP.Text = rdr.ReadLine
+                        txt_Port.Text = rdr.ReadLine
+                        txt_User.Text = rdr.ReadLine
+                        txt_Paßwort.Text = rdr.ReadLine
 
                         'Stream wieder freigeben und dateihandle schließen
                         rdr.Close()

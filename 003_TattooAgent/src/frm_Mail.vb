@@ -166,8 +166,8 @@ Public Class frm_Mail
       & vbCr & "Die eingegebene E-Mail Adresse ist noicht korrekt"
       MsgBox(str_Msg, MsgBoxStyle.Critical, "Fehler")
     Else
-      ' Line breaks become %0A so the mailto body keeps its paragraphs.
-      Dim str_Mail As String = Replace(txt_Schreiben.Text, vbCrLf, "%0A")
+      ' The body is percent-encoded, so line breaks become %0A and &, # or ? stay text.
+      Dim str_Mail As String = SetSyntax(txt_Schreiben.Text)
       Process.Start("mailto:" & txt_Empfänger.Text & "?subject=" & "Ihre Anfrage vom " & dtp_Mail.Text & "&body=" & str_Mail)
     End If
   End Sub
@@ -217,14 +217,19 @@ Public Class frm_Mail
       Catch ex As Exception 'smtpserver existiert nicht 
         MsgBox("Fehler: " & ex.Message.ToString)
       End Try
+      ' Releases the attached file and the connection.
+      mail.Dispose()
+      smtp.Dispose()
     Else
     cmd_Laden.PerformClick()
     End If
   End Sub
 
   Private Function fn_Check_Mail(ByVal mail As String) As Boolean
+    ' One address, or several separated by commas as frm_Main_Load fills the box.
+    Dim adr As String = "[\w\.\-]+@([\w\-]+\.)*[\w\-]{2,63}\.[a-zA-Z]{2,}"
     Dim rx As Regex = New _
-          Regex("^[\w\.\-]+@([\w\-]+\.)*[\w\-]{2,63}\.[a-zA-Z]{2,4}$")
+          Regex("^" & adr & "(\s*,\s*" & adr & ")*$")
     ' Prüfung auf das was von Außen eingegeben wird 
     If Not rx.IsMatch(txt_Empfänger.Text) Then
       Return False
@@ -251,6 +256,7 @@ Public Class frm_Mail
     str1 = Replace(str1, " ", "%20")
     str1 = Replace(str1, "!", "%21")
     str1 = Replace(str1, "#", "%23")
+    str1 = Replace(str1, "&", "%26")
     str1 = Replace(str1, "*", "%2A")
     str1 = Replace(str1, "/", "%2F")
     str1 = Replace(str1, "?", "%3F")

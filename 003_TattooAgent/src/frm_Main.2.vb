@@ -143,6 +143,20 @@ Partial Public Class frm_Main
                     frm_Config.txt_Frage_12.Text = ObjReaderINI.ReadLine
                     frm_Config.txt_Frage_13.Text = ObjReaderINI.ReadLine
 
+                    lbl_Frage_01.Text = frm_Config.txt_Frage_01.Text
+                    lbl_Frage_02.Text = frm_Config.txt_Frage_02.Text
+                    lbl_Frage_03.Text = frm_Config.txt_Frage_03.Text
+                    lbl_Frage_04.Text = frm_Config.txt_Frage_04.Text
+                    lbl_Frage_05.Text = frm_Config.txt_Frage_05.Text
+                    lbl_Frage_06.Text = frm_Config.txt_Frage_06.Text
+                    lbl_Frage_07.Text = frm_Config.txt_Frage_07.Text
+                    lbl_Frage_08.Text = frm_Config.txt_Frage_08.Text
+                    lbl_Frage_09.Text = frm_Config.txt_Frage_09.Text
+                    lbl_Frage_10.Text = frm_Config.txt_Frage_10.Text
+                    lbl_Frage_11.Text = frm_Config.txt_Frage_11.Text
+                    lbl_Frage_12.Text = frm_Config.txt_Frage_12.Text
+                    lbl_Frage_13.Text = frm_Config.txt_Frage_13.Text
+
                     frm_Config.txt_SMTP.Text = ObjReaderINI.ReadLine()
                     frm_Config.txt_Port.Text = ObjReaderINI.ReadLine()
                     frm_Config.txt_User.Text = ObjReaderINI.ReadLine()
@@ -509,8 +523,10 @@ Partial Public Class frm_Main
     Handles lilbl_AGB.LinkClicked
         If File.Exists(My.Application.Info.DirectoryPath & "\AGB.pdf") Then
             Process.Start(My.Application.Info.DirectoryPath & "\AGB.pdf")
-        Else
+        ElseIf File.Exists(My.Application.Info.DirectoryPath & "\AGB.doc") Then
             Process.Start(My.Application.Info.DirectoryPath & "\AGB.doc")
+        Else
+            MsgBox("Die AGB können nicht gefunden werden!", MsgBoxStyle.Exclamation, "Fehler")
         End If
     End Sub
 

@@ -21,7 +21,7 @@ Partial Public Class frm_Main
                 If .ShowDialog = DialogResult.OK Then
                     ' Encoding.Default is the system ANSI code page. Umlauts only come back
                     ' correctly if the file was written with the same encoding.
-                    Dim SR_Reader As New StreamReader(.OpenFile, System.Text.Encoding.Default)
+                    Using SR_Reader As New StreamReader(.OpenFile, System.Text.Encoding.Default)
                     ' The date line goes through VB's implicit String-to-Date conversion, so it
                     ' must parse under the current culture. The birthday line below follows the
                     ' same rule.
@@ -67,6 +67,7 @@ Partial Public Class frm_Main
                     cbo_Gutschein.Text = SR_Reader.ReadLine
                     txt_Gutschein.Text = SR_Reader.ReadLine
                     SR_Reader.Close()
+                    End Using
                 End If
                 Application.DoEvents()
             End With
@@ -166,12 +167,14 @@ Partial Public Class frm_Main
 
     End Sub
     Private Sub cmd_Dokumentation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Dokumentation.Click
-        ' The PDF is preferred. Otherwise the .doc copy is started without an existence check.
+        ' The PDF is preferred, otherwise the .doc copy is started.
         If File.Exists(My.Application.Info.DirectoryPath & "\D026_00.pdf") Then
             Process.Start(My.Application.Info.DirectoryPath & "\D026_00.pdf")
 
-        Else
+        ElseIf File.Exists(My.Application.Info.DirectoryPath & "\D026_00.doc") Then
             Process.Start(My.Application.Info.DirectoryPath & "\D026_00.doc")
+        Else
+            MsgBox("Die Dokumentation kann nicht gefunden werden!", MsgBoxStyle.Exclamation, "Fehler")
         End If
     End Sub
     Private Sub cmd_Hilfe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Hilfe.Click

@@ -142,6 +142,8 @@ L1:
 
 L2:
         MsgBox("Die Dokumentvorlage 'Einwilligung.dot' konnte nicht geöffnet werden !", 16, "Fehler")
+        ' Word was never made visible, so a Word started here is quit at L0 even with bl_Word set.
+        bl_Word = False
 
         GoTo L0
 
@@ -168,7 +170,7 @@ L2:
 
     Private Function fn_Check_Mail_1(ByVal str_Email As String) As Boolean
 
-        Dim exp_Email As New System.Text.RegularExpressions.Regex("^[\w\.\-]+@([\w\-]+\.)*[\w\-]{2,63}\.[a-zA-Z]{2,4}$")
+        Dim exp_Email As New System.Text.RegularExpressions.Regex("^[\w\.\-]+@([\w\-]+\.)*[\w\-]{2,63}\.[a-zA-Z]{2,}$")
 
         ' Reguläre Ausdruck überprüfen.
         If Not exp_Email.IsMatch(str_Email) Then

@@ -40,6 +40,7 @@ Public Class frm_PLZ
                 int_Treffer = int_Treffer + 1
             End If
         Loop
+        sr_DSV.Close()
 
         fn_Treffer_Auswerten()
 
