@@ -136,6 +136,72 @@ Public Class PelveDexPlannerTests
     End Sub
 
     <Fact>
+    Public Sub Plan_ALateDecemberMondayOfTheNextYearsFirstWeekShowsKW1()
+        ' The first year to come whose last Monday (29, 30 or 31 December) opens week 1 of the next year.
+        Dim planYear = Enumerable.Range(Date.Today.Year + 1, 7).First(Function(y) New Date(y, 12, 31).DayOfWeek <= DayOfWeek.Wednesday AndAlso New Date(y, 12, 31).DayOfWeek <> DayOfWeek.Sunday)
+        Dim monday = New Date(planYear, 12, 31)
+        Do Until monday.DayOfWeek = DayOfWeek.Monday
+            monday = monday.AddDays(-1)
+        Loop
+        BuildPlan(Sub(frm)
+                      UI.MouseClick(frm.obYearOther)
+                      frm.clYearOther.SelectedIndex = planYear - Date.Today.Year
+                      frm.obVertical.Checked = True
+                      frm.cbKWs.Checked = True
+                  End Sub,
+                  Sub(sheet, frm)
+                      Assert.Equal("  Jahresplan " & planYear, Cell(sheet, 1, 1).Value)
+                      Assert.Equal(Format(monday, "d ddd") & "        KW 1", Cell(sheet, 3 + (monday.Day - 1) * 3, 12).Value)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Plan_ProtectedWorkbook_LeavesTheUsersSheetAlone()
+        UI.Run(Sub(d)
+                   Dim addin = PelveDexTests.Connect()
+                   gobjExcel.ActiveWorkbook.ProtectStructure = True
+                   d.OnDialog = Sub(f)
+                                    Dim frm = TryCast(f, frmMain)
+                                    If frm IsNot Nothing Then UI.InDialog(d, f, Sub() frm.btnDoIt.PerformClick())
+                                End Sub
+                   addin.rbtnRunAddIn.PerformClick()
+                   Dim sheet = CType(gobjExcel.ActiveSheet, XL.Worksheet)
+                   Assert.Equal({"Tabelle1"}, gobjExcel.ActiveWorkbook.Sheets.Cast(Of XL.Worksheet).Select(Function(s) s.Name))
+                   Assert.Null(Cell(sheet, 1, 1).Value)
+                   Assert.Empty(sheet.Pictures)
+                   addin.Disconnect()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Plan_NewNameLeftEmpty_LeavesTheUsersSheetAlone()
+        Dim user As XL.Worksheet = Nothing
+        UI.Run(Sub(d)
+                   Dim addin = PelveDexTests.Connect()
+                   d.OnDialog = Sub(f)
+                                    Dim box = TryCast(f, frmInpBoxEx)
+                                    If box IsNot Nothing Then UI.InDialog(d, f, Sub() box.btnCancel.PerformClick())
+                                    Dim frm = TryCast(f, frmMain)
+                                    If frm Is Nothing Then Return
+                                    UI.InDialog(d, f, Sub()
+                                                       ' The user's sheet has the plan's name, and a plan is built without the preview
+                                                       ' (btnPreview's click does this once the code has unchecked it).
+                                                       user = gobjExcel.ActiveWorkbook.Sheets.Add()
+                                                       user.Name = frm.txtSheetName.Text
+                                                       frm.btnPreview.Checked = ComponentFactory.Krypton.Toolkit.ButtonCheckState.Unchecked
+                                                       frm.FillSheet(frmMain.eUpdateMode.umAlles)
+                                                   End Sub)
+                                End Sub
+                   addin.rbtnRunAddIn.PerformClick()
+                   Assert.Same(user, gobjExcel.ActiveSheet)
+                   Assert.Empty(user.Pictures)
+                   Assert.Empty(user.MergedAreas)
+                   Assert.True(gobjExcel.ScreenUpdating AndAlso gobjExcel.DisplayAlerts)
+                   addin.Disconnect()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub HolidayCodes_FixedEasterRelativeAndNthWeekday()
         Assert.Equal(New Date(2027, 10, 3), INICodeToDate("010031000000000", 2027))
         Assert.Equal(New Date(2027, 3, 26), INICodeToDate("020020000000000", 2027))
@@ -150,13 +216,20 @@ Public Class PelveDexPlannerTests
     End Sub
 
     <Fact>
-    Public Sub SchoolHolidays_MatchWithinARangeOfTheChosenRegion()
+    Public Sub SchoolAndPublicHolidays_MatchOnlyTheirDates()
         UI.Run(Sub(d)
                    Dim frm As New frmMain
                    FerienLaden("DE")
                    frm.clBundesland.SelectedIndex = frm.clBundesland.Items.Add("*")
                    Assert.Equal("Osterferien *, " & vbLf & " 22.03.2027 - 02.04.2027", frm.FerienCheck(New Date(2027, 4, 2)))
                    Assert.Equal("", frm.FerienCheck(New Date(2027, 4, 3)))
+                   ' An empty item in a date list, as a trailing comma gives, matches no day.
+                   arrFerien(1).Termine &= ","
+                   Assert.Equal("", frm.FerienCheck(New Date(2027, 4, 3)))
+                   FeiertageLaden("DE", 2027)
+                   arrFeiertage(1).Termin &= ","
+                   Assert.Equal("Tag der Deutschen Einheit, " & vbLf & "03.10.2027", frm.FeiertageCheck(New Date(2027, 10, 3)))
+                   Assert.Equal("", frm.FeiertageCheck(New Date(2027, 10, 4)))
                    frm.clBundesland.SelectedIndex = frm.clBundesland.Items.Add("BY")
                    Assert.Equal("", frm.FerienCheck(New Date(2027, 4, 2)))
                    frm.Dispose()

@@ -212,9 +212,13 @@ Public Class PelveDexTests
                           checkedAfterClick.Add(String.Join(",", {frm.obGermany, frm.obAustria, frm.obSwiss}.Where(Function(b) b.Checked).Select(Function(b) b.Name)))
                           countries.Add(GetSetting("DranoNia", "XlJahresplan", "Country"))
                       Next
+                      ' Another year keeps the chosen country.
+                      UI.MouseClick(frm.obAustria)
+                      UI.MouseClick(frm.obYear3)
+                      countries.Add(GetSetting("DranoNia", "XlJahresplan", "Country"))
                   End Sub)
         Assert.Equal({"obAustria", "obSwiss", "obGermany"}, checkedAfterClick)
-        Assert.Equal({"AT", "CH", "DE"}, countries)
+        Assert.Equal({"AT", "CH", "DE", "AT"}, countries)
     End Sub
 
     <Fact>

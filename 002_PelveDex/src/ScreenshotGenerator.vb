@@ -68,6 +68,7 @@ Public Class ScreenshotGenerator
         ' bitmap is returned.
         ReleaseDC(hWnd, hSrcDC)
         Gfx.ReleaseHdc(hDestDC)
+        Gfx.Dispose()
 
         Capture = Bmp
 

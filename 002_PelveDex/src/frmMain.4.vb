@@ -180,7 +180,7 @@ Partial Public Class frmMain
                         End If
 
                     Else 'wenn nur ein einzelner Termin
-                        If dtDate = CDate(vXE(utdx)) Then
+                        If IsDate(vXE(utdx)) AndAlso dtDate = CDate(vXE(utdx)) Then
                             blnWork = True
                         End If
                     End If
@@ -239,7 +239,7 @@ Partial Public Class frmMain
 
             For utdx = 0 To UBound(vXE)
 
-                If dtDate = CDate(vXE(utdx)) Then
+                If IsDate(vXE(utdx)) AndAlso dtDate = CDate(vXE(utdx)) Then
                     blnWork = True
                 End If
 

@@ -42,7 +42,7 @@ Partial Public Class frmMain
                 ' Week-number refresh on an existing sheet: no sheet is created and no labels are
                 ' written. The day loop below rewrites each day's text with or without its week
                 ' number but skips all colouring, names and notes. The logo, link and freeze steps
-                ' after the loop still run.
+                ' after the loop were done when the sheet was built and are skipped.
                 Case eUpdateMode.umKWs
                     .ScreenUpdating = False
                     GoTo DoNotTouchMeAnyFurther
@@ -66,6 +66,7 @@ Partial Public Class frmMain
                         If btnPreview.Checked = ButtonCheckState.Checked Then
                             MsgBoxEx("Arbeitsmappe ist geschützt, Vorschau nicht möglich...", Nothing, eIcons.vbExclamation, 0, 0, False, txtTitel, "", "Diese Meldung nicht mehr anzeigen")
                             btnPreview.Checked = ButtonCheckState.Unchecked
+                            Exit Sub
                         Else
                             MsgBoxEx("Arbeitsmappe ist geschützt, bitte Schutz aufheben und Add-In erneut aufrufen...", Nothing, eIcons.vbExclamation, 0, 0, False, txtTitel, "", "Diese Meldung nicht mehr anzeigen")
                             btnCancel_Click(btnCancel, Nothing)
@@ -106,9 +107,9 @@ Partial Public Class frmMain
                         If objSheet.Name = SheetName Then
                             If btnPreview.Checked = ButtonCheckState.Unchecked Then
                                 strText = InpBoxEx("Es ist bereits ein Tabellenblatt '" & SheetName & "' vorhanden - bitte wählen Sie einen anderen Namen:", txtTitel, SheetName & "_2", eIcons.vbQuestion, "OK", "", True, "Tabellenblatt ersetzen", False)
-                                ' An empty answer skips building the sheet and goes straight to
-                                ' the logo and link step.
-                                If strText = "" Then GoTo DoesNothing
+                                ' An empty answer cancels: nothing is built, and only the Excel
+                                ' settings are restored.
+                                If strText = "" Then GoTo DoNotChangethisRoutine
 
                                 ' The returned text carries two extra characters at its end. A
                                 ' final "1" means the existing sheet is to be replaced. Otherwise
@@ -434,9 +435,7 @@ DoNotTouchMeAnyFurther:
                         If cbKWs.Checked And CurrDate.DayOfWeek = DayOfWeek.Monday Then
                             ' Week numbers appear only on Mondays. Weeks start on Monday, and week
                             ' 1 is the first week with at least four days in the new year.
-                            KW = "KW " & DatePart(DateInterval.WeekOfYear, _
-                                CurrDate, FirstDayOfWeek.Monday, _
-                                FirstWeekOfYear.FirstFourDays)
+                            KW = "KW " & WOY(CurrDate)
 
                             strText = strText & "        " & KW
                             ' The value has to be written before Characters can address part of
@@ -724,8 +723,10 @@ DoNotTouchMeAnyFurther:
 
 #End Region
 
-' Runs after a full build, after a week-number refresh and when the name prompt is left empty. The
-' logo travels through the Windows clipboard, so whatever the user had copied there is replaced.
+            If UpdateMode = eUpdateMode.umKWs Then GoTo DoNotChangethisRoutine
+
+' Runs after a full build. The logo travels through the Windows clipboard, so whatever the user
+' had copied there is replaced.
 DoesNothing:
             ' Paste logo into calender sheet
             Clipboard.SetData(DataFormats.Bitmap, picLogo.Image)

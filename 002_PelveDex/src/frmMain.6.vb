@@ -127,8 +127,9 @@ Partial Public Class frmMain
 				.SelectedIndex = 0
 			End If
 		End With
-		' At startup the country comes from the settings, so it is not written back.
-		If Startup Then
+		' At startup the country comes from the settings, so it is not written back. Only the
+		' newly checked button writes it; the year handlers pass obGermany whatever is checked.
+		If Startup OrElse Not sender.Checked Then
 			' nothing
 		Else
 			If sender Is obGermany Then
@@ -265,8 +266,8 @@ Partial Public Class frmMain
 				' Heading and entry fonts follow a base font change, but only outside startup.
 				clHeadingFont.Text = clBaseFont.Text
 				clEntryFont.Text = clBaseFont.Text
-				lblSaCell.Font = fNew
-				lblSoCell.Font = fNew
+				lblSaCell.Font = New Drawing.Font(fNew, lblSaCell.Font.Style)
+				lblSoCell.Font = New Drawing.Font(fNew, lblSoCell.Font.Style)
 				SaveSetting("DranoNia", "XlJahresplan", "BaseFont", clBaseFont.Text)
 			End If
 		ElseIf sender.Equals(clHeadingFont) Then

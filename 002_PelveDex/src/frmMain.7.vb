@@ -20,7 +20,7 @@ Partial Public Class frmMain
             End If
         Next
         If Startup Then Exit Sub
-        If cbFerien.Checked Then
+        If cbFeiertage.Checked Then
             If obGermany.Checked = True Then
                 Country = "DE"
             ElseIf obAustria.Checked = True Then
@@ -89,19 +89,17 @@ Partial Public Class frmMain
             End If
         Next
 
-        ' Saturday and Sunday colour controls follow their own day's box. This comes after the
-        ' group loop, which would otherwise leave them at the group state.
-        If sender Is cbSa Then
-            lblSaCell.Enabled = cbSa.Checked
-            btnChooseColorSaText.Enabled = cbSa.Checked
-            btnChooseColorSaBack.Enabled = cbSa.Checked
-            cbSaBold.Enabled = cbSa.Checked
-        ElseIf sender Is cbSo Then
-            lblSoCell.Enabled = cbSo.Checked
-            btnChooseColorSoText.Enabled = cbSo.Checked
-            btnChooseColorSoBack.Enabled = cbSo.Checked
-            cbSoBold.Enabled = cbSo.Checked
-        End If
+        ' Saturday and Sunday colour controls follow their own day's box, whichever box was
+        ' clicked. This comes after the group loop, which would otherwise leave them at the group
+        ' state.
+        lblSaCell.Enabled = cbSa.Checked
+        btnChooseColorSaText.Enabled = cbSa.Checked
+        btnChooseColorSaBack.Enabled = cbSa.Checked
+        cbSaBold.Enabled = cbSa.Checked
+        lblSoCell.Enabled = cbSo.Checked
+        btnChooseColorSoText.Enabled = cbSo.Checked
+        btnChooseColorSoBack.Enabled = cbSo.Checked
+        cbSoBold.Enabled = cbSo.Checked
 
         If Startup Then Exit Sub
         SaveSetting("DranoNia", "XlJahresplan", "MarkDays", Value)

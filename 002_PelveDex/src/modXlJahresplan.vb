@@ -32,8 +32,8 @@ Module modXlJahresplan
     Public CurrSettings As tSettings
     ''' <summary>
     ''' Both arrays are filled from index 1, and slot 0 stays empty. cntFeiertage equals the upper
-    ''' bound of arrFeiertage. cntFerien is the raw line count including blank lines, so
-    ''' UBound(arrFerien) gives the number of vacation entries.
+    ''' bound of arrFeiertage, and cntFerien that of arrFerien: blank lines of the vacation text are
+    ''' not counted.
     ''' </summary>
     Public arrFerien() As tFerien
     Public cntFerien As Integer
@@ -258,15 +258,14 @@ Public Sub FerienLaden(strLand As String)
     For lngCnt = 1 To cntFerien
         
         strTemp = Trim(varIdx(lngCnt - 1))
-        ' Blank lines, such as one after a trailing line break, are skipped but still use up their
-        ' index.
+        ' Blank lines, such as one after a trailing line break, are skipped and use up no index.
         If strTemp = "" Then Continue For
         
         ' A line with fewer than four fields raises on the missing index. On Error Resume Next
         ' leaves the remaining fields empty, and the entry still counts.
         arrREF = Split(strTemp, "|")
         
-        With arrFerien(lngCnt)
+        With arrFerien(cntIdx + 1)
             .Land = arrREF(0)
             .Bundesland = arrREF(1)
             .Bezeichnung = arrREF(2)
@@ -277,9 +276,9 @@ Public Sub FerienLaden(strLand As String)
         
     Next
 
-    ' Trims to the number of stored entries. With a single trailing blank line, this drops exactly
-    ' the unused last slot.
+    ' Trims to the number of stored entries, which the callers then count up to.
     ReDim Preserve arrFerien(cntIdx)
+    cntFerien = cntIdx
     
 End Sub
 

@@ -67,9 +67,11 @@ Module modZenroRel
 
     Public hWndTimer As IntPtr
     Private Const idTimer As Integer = 777
+    ' Kept here so the delegate handed to SetTimer is not collected before the timer fires.
+    Private SchedMouseclickTimer As dSchedMouseclickTimerProc = AddressOf SchedMouseclickTimerProc
 
-    Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As Long, ByVal bRevert As Long) As Long
-    Private Declare Function EnableMenuItem Lib "user32" (ByVal hMenu As Long, ByVal wIDEnableItem As Long, ByVal wEnable As Long) As Long
+    Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As IntPtr, ByVal bRevert As Integer) As IntPtr
+    Private Declare Function EnableMenuItem Lib "user32" (ByVal hMenu As IntPtr, ByVal wIDEnableItem As Integer, ByVal wEnable As Integer) As Integer
     Public Declare Function SetForegroundWindow Lib "user32" (ByVal hWnd As Long) As Long
     Public Declare Function SetParent Lib "user32" (ByVal hWndChild As IntPtr, ByVal hWndNewParent As IntPtr) As Integer
     Public Declare Function ShowWindow Lib "user32" (ByVal hwnd As IntPtr, ByVal nCmdShow As Long) As Integer
@@ -84,7 +86,7 @@ Module modZenroRel
     Public Declare Function PlaySound Lib "winmm.dll" Alias "PlaySoundA" (ByVal lpszName As String, ByVal hModule As Integer, ByVal dwFlags As Integer) As Integer
     Public Declare Sub mouse_event Lib "user32" (ByVal dwFlags As Integer, ByVal dx As Integer, ByVal dy As Integer, ByVal cButtons As Integer, ByVal dwExtraInfo As Integer)
     Public Declare Function SetCursorPos Lib "user32" (ByVal X As Integer, ByVal Y As Integer) As Integer
-    Public Declare Function GetCursorPos Lib "user32" (ByVal lpPoint As POINTAPI) As Integer
+    Public Declare Function GetCursorPos Lib "user32" (ByRef lpPoint As POINTAPI) As Integer
     Public Declare Function SetTimer Lib "user32" (ByVal hWnd As IntPtr, ByVal nIDEvent As Integer, ByVal uElapse As Integer, ByVal lpTimer As dSchedMouseclickTimerProc) As Integer
     Public Declare Function KillTimer Lib "user32" (ByVal hWnd As IntPtr, ByVal nIDEvent As Integer) As Integer
 
@@ -103,7 +105,7 @@ Module modZenroRel
 
         Dim lErrNum As Long
         Dim hShellExec As Long
-        Dim sErrDesc As Long
+        Dim sErrDesc As String
 
         If sParameters = "" And sDefaultDir = "" Then
             hShellExec = ShellExecuteForExplore(CType(Owner, IntPtr), sOperation, sFile, CType(0, IntPtr), CType(0, String), eShellShowConstants.essSW_SHOWNORMAL)
@@ -156,7 +158,7 @@ Module modZenroRel
                 sErrDesc = "An error occurred when trying to open or print the selected file"
         End Select
 
-        Err.Raise(lErrNum, sErrDesc, txtProgName, sErrDesc)
+        Err.Raise(lErrNum, txtProgName, sErrDesc)
 
         Return False
 
@@ -376,7 +378,7 @@ Module modZenroRel
             idxfront = Len(str) \ 2 - 2
             idxend = Len(str) \ 2 - 2
             trimstr = str
-            Do Until GetTextWidth(trimstr, ctrl) + lngCutWidth <= ctrl.Width - 25
+            Do Until GetTextWidth(trimstr, ctrl) + lngCutWidth <= ctrl.Width - 25 Or idxfront <= 0
                 idxfront = idxfront - 1
                 idxend = idxend - 1
                 trimstr = Left(trimstr, idxfront) & strMsg & Right(trimstr, idxend)
@@ -427,7 +429,7 @@ Module modZenroRel
 
         On Error Resume Next
 
-        If TypeName(F.Owner) = "Form" Then
+        If TypeOf F.Owner Is Form Then
             If F.Owner.Tag <> "" Then
                 Dim arrStr() As String = Split(F.Owner.Tag, "|")
                 F.Owner.Text = " " & arrStr(CurrLang)
@@ -584,7 +586,7 @@ Module modZenroRel
         WriteLOG("HKCU/Doku: " & strInfo)
 
         If strInfo = "" Then
-            strInfo = My.Computer.Registry.LocalMachine.GetValue("Software\DranoNia\XlJahresplan\Doku", "")
+            strInfo = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\DranoNia\XlJahresplan", "Doku", "")
             WriteLOG("HKLM/Doku: " & strInfo)
         End If
 
@@ -795,7 +797,7 @@ Module modZenroRel
 
     Public Sub DisableCloseButton(ByVal aForm As System.Windows.Forms.Form)
 
-        EnableMenuItem(GetSystemMenu(aForm.Handle.ToInt64, 0), SC_CLOSE, MF_GRAYED)
+        EnableMenuItem(GetSystemMenu(aForm.Handle, 0), SC_CLOSE, MF_GRAYED)
 
     End Sub
 
@@ -1155,11 +1157,11 @@ ByVal strEncrKey As String) As String
 
     Public Function VarPtr(ByVal o As Object) As IntPtr
 
-        Dim g As GCHandle, VPtr As Integer
+        Dim g As GCHandle, VPtr As IntPtr
 
         g = GCHandle.Alloc(o, GCHandleType.Pinned)
 
-        VPtr = g.AddrOfPinnedObject.ToInt32
+        VPtr = g.AddrOfPinnedObject
 
         g.Free()
 
@@ -1246,7 +1248,7 @@ ByVal strEncrKey As String) As String
         End If
     End Function
 
-    Public Sub SchedMouseclickTimerProc()
+    Public Sub SchedMouseclickTimerProc(ByVal hWnd As IntPtr, ByVal uMsg As Integer, ByVal idEvent As IntPtr, ByVal dwTime As Integer)
 
         KillTimer(hWndTimer, idTimer)
         RightClick()
@@ -1256,7 +1258,7 @@ ByVal strEncrKey As String) As String
     Public Sub SchedMouseClick(ByVal hWnd As IntPtr)
 
         hWndTimer = hWnd
-        SetTimer(hWndTimer, idTimer, 20, AddressOf SchedMouseclickTimerProc)
+        SetTimer(hWndTimer, idTimer, 20, SchedMouseclickTimer)
 
     End Sub
 
@@ -1395,7 +1397,7 @@ ByVal strEncrKey As String) As String
         Public hProcess As Integer
     End Structure
 
-    Public Delegate Sub dSchedMouseclickTimerProc()
+    Public Delegate Sub dSchedMouseclickTimerProc(ByVal hWnd As IntPtr, ByVal uMsg As Integer, ByVal idEvent As IntPtr, ByVal dwTime As Integer)
 
     Public Enum eShellShowConstants
         essSW_HIDE = 0

@@ -262,7 +262,7 @@ Public Class ucCommonOptions
             Exit Sub
         End If
         strMsg = strLOGFile & vbCrLf & vbCrLf
-        strMsg = strMsg & IIf(CurrLang = 0, "wirklich löschen?", "")
+        strMsg = strMsg & IIf(CurrLang = 0, "wirklich löschen?", "really delete?")
         Beep()
         ' Only an explicit No aborts the deletion.
         If MsgBox(strMsg, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, txtTitel) = MsgBoxResult.No Then
@@ -356,11 +356,12 @@ Public Class ucCommonOptions
     Private Sub clTaskPal_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clTaskPal.SelectedIndexChanged
         On Error Resume Next
 
-        Dim thePM As PaletteModeManager
-        ' Indices are one higher than in clPaletteMode because "<Standard>" occupies index 0.
+        Dim thePM As PaletteMode
+        ' Indices are one higher than in clPaletteMode because "<Standard>" occupies index 0, which
+        ' follows the global palette.
         Select Case clTaskPal.SelectedIndex
             Case 0
-                thePM = KryptonManager.GlobalPaletteMode
+                thePM = PaletteMode.Global
             Case 1
                 thePM = PaletteMode.ProfessionalSystem
             Case 2

@@ -171,6 +171,7 @@ Namespace Microsoft.Office.Interop.Excel
         ''' <summary>A new sheet before or after the given one (else before the active one); it becomes active.</summary>
         Public Function Add(Optional Before As Object = Nothing, Optional After As Object = Nothing,
                             Optional Count As Object = Nothing, Optional Type As Object = Nothing) As Worksheet
+            If book.ProtectStructure Then Throw New InvalidOperationException("Die Arbeitsmappe ist geschützt.")
             Dim sheet As New Worksheet(book, NewName())
             If After IsNot Nothing Then
                 List.Insert(List.IndexOf(CType(After, Worksheet)) + 1, sheet)
