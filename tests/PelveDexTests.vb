@@ -144,6 +144,16 @@ Public Class PelveDexTests
                    addin.rbtnHelp.PerformClick()
                    ' The document is handed to the desktop; where that fails, the message names it.
                    Assert.All(d.Seen, Sub(s) Assert.Contains(guide, s))
+                   ' Without the user's setting, the machine's (as an installer writes it) names the document.
+                   DeleteSetting("DranoNia", "XlJahresplan", "Doku")
+                   d.Seen.Clear()
+                   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\DranoNia\XlJahresplan").SetValue("Doku", guide)
+                   Try
+                       addin.rbtnHelp.PerformClick()
+                   Finally
+                       Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("Software\DranoNia")
+                   End Try
+                   Assert.All(d.Seen, Sub(s) Assert.Contains(guide, s))
                    addin.Disconnect()
                End Sub)
         Assert.Equal({"Sie finden eine Kurz-Anleitung zu diesem Add-In im Start-Menü unter 'Programme-DranoNia'..."}, seen)
