@@ -175,25 +175,21 @@ Public Class PelveDexPlannerTests
 
     <Fact>
     Public Sub Plan_NewNameLeftEmpty_LeavesTheUsersSheetAlone()
-        Dim user As XL.Worksheet = Nothing
         UI.Run(Sub(d)
                    Dim addin = PelveDexTests.Connect()
+                   ' Protected windows: the plan is built at once under its name, which the user's sheet has.
+                   Dim user = CType(gobjExcel.ActiveSheet, XL.Worksheet)
+                   user.Name = "Jahresplan " & Year
+                   gobjExcel.ActiveWorkbook.ProtectWindows = True
+                   Dim asked = False
                    d.OnDialog = Sub(f)
                                     Dim box = TryCast(f, frmInpBoxEx)
-                                    If box IsNot Nothing Then UI.InDialog(d, f, Sub() box.btnCancel.PerformClick())
-                                    Dim frm = TryCast(f, frmMain)
-                                    If frm Is Nothing Then Return
-                                    UI.InDialog(d, f, Sub()
-                                                       ' The user's sheet has the plan's name, and a plan is built without the preview
-                                                       ' (btnPreview's click does this once the code has unchecked it).
-                                                       user = gobjExcel.ActiveWorkbook.Sheets.Add()
-                                                       user.Name = frm.txtSheetName.Text
-                                                       frm.btnPreview.Checked = ComponentFactory.Krypton.Toolkit.ButtonCheckState.Unchecked
-                                                       frm.FillSheet(frmMain.eUpdateMode.umAlles)
-                                                   End Sub)
+                                    If box IsNot Nothing Then asked = True : UI.InDialog(d, f, Sub() box.btnCancel.PerformClick())
+                                    If TypeOf f Is frmMain Then UI.InDialog(d, f, Sub() CType(f, frmMain).btnCancel.PerformClick())
                                 End Sub
                    addin.rbtnRunAddIn.PerformClick()
-                   Assert.Same(user, gobjExcel.ActiveSheet)
+                   Assert.True(asked)
+                   Assert.Equal({user}, gobjExcel.ActiveWorkbook.Sheets.Cast(Of XL.Worksheet))
                    Assert.Empty(user.Pictures)
                    Assert.Empty(user.MergedAreas)
                    Assert.True(gobjExcel.ScreenUpdating AndAlso gobjExcel.DisplayAlerts)

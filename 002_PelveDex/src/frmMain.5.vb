@@ -66,7 +66,9 @@ Partial Public Class frmMain
                         If btnPreview.Checked = ButtonCheckState.Checked Then
                             MsgBoxEx("Arbeitsmappe ist geschützt, Vorschau nicht möglich...", Nothing, eIcons.vbExclamation, 0, 0, False, txtTitel, "", "Diese Meldung nicht mehr anzeigen")
                             btnPreview.Checked = ButtonCheckState.Unchecked
-                            Exit Sub
+                            ' Protected windows still take the plan's sheet, built without a preview;
+                            ' a protected structure takes no new sheet, so nothing is built.
+                            If .ActiveWorkbook.ProtectStructure Then Exit Sub
                         Else
                             MsgBoxEx("Arbeitsmappe ist geschützt, bitte Schutz aufheben und Add-In erneut aufrufen...", Nothing, eIcons.vbExclamation, 0, 0, False, txtTitel, "", "Diese Meldung nicht mehr anzeigen")
                             btnCancel_Click(btnCancel, Nothing)
