@@ -1183,7 +1183,7 @@ ByVal strEncrKey As String) As String
             End If
         Next
 
-        If strRet <> "" Then strRet = Left(strRet, Len(strRet) - 1)
+        If strRet <> "" Then strRet = Left(strRet, Len(strRet) - Len(strDelimiter))
 
         Return strRet
 
