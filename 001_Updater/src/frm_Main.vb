@@ -34,7 +34,7 @@ Public Class frm_Main
         If My.Computer.Network.IsAvailable Then
 
             Try
-                Dim bl_Ping As Boolean = My.Computer.Network.Ping("www.obviro.example")
+                My.Computer.Network.Ping("www.obviro.example")
             Catch
             End Try
 
@@ -174,7 +174,7 @@ Public Class frm_Main
 
             Dim DieZip As New ICSharpCode.SharpZipLib.Zip.FastZip
 
-            DieZip.CreateZip(("Backup.zip"), My.Application.Info.DirectoryPath, "True", "Test.txt", "")
+            DieZip.CreateZip("Backup.zip", My.Application.Info.DirectoryPath, True, "Test.txt", "")
             MsgBox("Die Datei wurde erfolgreich komprimiert", MsgBoxStyle.Information, "Datei-Komprimierung")
 
         Else
