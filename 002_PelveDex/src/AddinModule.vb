@@ -163,7 +163,7 @@ Me.SupportedApps = AddinExpress.MSO.ADXOfficeHostApp.ohaExcel
 
   Private Sub AddinModule_AddinInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.AddinInitialize
     On Error Resume Next
-    gobjApplication = CType(Me.ExcelApp, Excel._Application)
+    gobjApplication = Me.ExcelApp
     gobjExcel = CType(Me.ExcelApp, Excel.Application)
     gobjAssy = System.Reflection.Assembly.GetExecutingAssembly
     GetTitleText()
@@ -190,11 +190,11 @@ Me.SupportedApps = AddinExpress.MSO.ADXOfficeHostApp.ohaExcel
     On Error Resume Next
 
     Dim strCurrLang As String = modZenroRel.AppDataPath()
-    strCurrLang = GetSetting("DranoNia", "XlJahresplan", "CurrLang", "0")
+    strCurrLang = GetSetting(txtApp, txtSect, "CurrLang", "0")
     ' Val gives 0 for non-numeric text. A value above 255 makes CByte fail, and the error is
     ' swallowed, so CurrLang keeps its previous value.
     CurrLang = CByte(Val(strCurrLang))
-    strCurrLang = GetSetting("DranoNia", "XlJahresplan", "DoProto", "0")
+    strCurrLang = GetSetting(txtApp, txtSect, "DoProto", "0")
     ' Only the exact string "1" switches logging on.
     DoProto = (strCurrLang = "1")
 

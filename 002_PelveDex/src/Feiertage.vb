@@ -150,7 +150,7 @@ Module Feiertage
         '12       X-ter-Tag 1
         '13       Tag2      09
 
-        Dim def_date As Date, res_date As Date
+        Dim def_date As Date
 
         Dim op As Integer           'Enthält Option
         Dim d As Integer            'Macht den absoluten Tag aus
@@ -160,7 +160,6 @@ Module Feiertage
         Dim wd As Integer           'Enthält Wochentag
         Dim ba1 As Integer          'Enthält Vorzeichen des Zahlenwertes
         Dim ba2 As Integer          'Enthält Betrag des Zahlenwertes
-        Dim first As Integer        'Enthält Tag des ersten Tages im Monat
 
         ' Only 15-character codes are read. Any other length returns the default Date, 1 January
         ' of year 1. A non-digit character in a field raises a conversion error. Position 15 is
@@ -191,7 +190,7 @@ Module Feiertage
                         ba1 = -1
                     End If
                     'EasterSunday steht im Modul.
-                    def_date = DateAdd(DateInterval.Day, CType(d * ba1, Double), EasterSunday(yr))
+                    def_date = DateAdd(DateInterval.Day, d * ba1, EasterSunday(yr))
                 Case 3
                     ' ord 6 or higher means the last such weekday. Example: for the last Sunday of
                     ' October 2026, the first Sunday of November is the 1st, and 7 days back gives
@@ -275,7 +274,6 @@ Module Feiertage
                         Optional ByVal ord As Integer = 1, Optional ByVal start As Integer = 1) As Date
         ' Amerikanischer Wochentag: So:1, Mo:2, usw.
         Dim xday As Integer, dfo As Integer
-        Dim lxdf As Long, lm As Long, ly As Long
         Dim lwds As Long, lwdi As Long, ld As Long, lfx As Long
 
         ' Weekday is counted from the day after wday, so wday itself is day 7 and dfo runs 0 to 6:

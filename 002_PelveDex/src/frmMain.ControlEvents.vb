@@ -77,7 +77,7 @@ Partial Public Class frmMain
 		' Both buttons raise this event on every switch; only the newly checked one goes on, so
 		' the setting is written once. The control name is stored, e.g. "obVertical".
 		If Startup Or sender.Checked = False Then Exit Sub
-		SaveSetting("DranoNia", "XlJahresplan", "Orientation", sender.Name)
+		SaveSetting(txtApp, txtSect, "Orientation", sender.Name)
 		If btnPreview.Checked = ButtonCheckState.Checked Then
 			FillSheet(eUpdateMode.umAlles)
 		End If
@@ -119,7 +119,7 @@ Partial Public Class frmMain
 				End If
 			Next
 			' The region is remembered per country under keys such as "DE/SubCountry".
-			Bundesland = GetSetting("DranoNia", "XlJahresplan", Land & "/SubCountry", "")
+			Bundesland = GetSetting(txtApp, txtSect, Land & "/SubCountry", "")
 			If Bundesland <> "" Then
 				.Text = Bundesland
 			Else
@@ -133,11 +133,11 @@ Partial Public Class frmMain
 			' nothing
 		Else
 			If sender Is obGermany Then
-				SaveSetting("DranoNia", "XlJahresplan", "Country", "DE")
+				SaveSetting(txtApp, txtSect, "Country", "DE")
 			ElseIf sender Is obAustria Then
-				SaveSetting("DranoNia", "XlJahresplan", "Country", "AT")
+				SaveSetting(txtApp, txtSect, "Country", "AT")
 			ElseIf sender Is obSwiss Then
-				SaveSetting("DranoNia", "XlJahresplan", "Country", "CH")
+				SaveSetting(txtApp, txtSect, "Country", "CH")
 			End If
 		End If
 	End Sub
@@ -205,47 +205,47 @@ Partial Public Class frmMain
 				frTabColorSample.StateCommon.Back.Color1 = dlg.Color
 				' Colours are stored as OLE colour values as Excel uses them, e.g. RGB(255,0,0) is
 				' stored as 255.
-				SaveSetting("DranoNia", "XlJahresplan", "TabColor", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "TabColor", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 				If btnPreview.Checked = ButtonCheckState.Checked Then ' update new TabColor in preview
 					' Of the colours, only the tab colour is written to the preview sheet here.
 					gobjExcel.ActiveSheet.Tab.Color = System.Drawing.ColorTranslator.ToOle(dlg.Color)
 				End If
 			ElseIf sender.Equals(btnChooseHeadingTextcolor) Then 'Textcolor
 				lblHeadingCell.ForeColor = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "HeadingCellFore", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "HeadingCellFore", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			ElseIf sender.Equals(btnChooseHeadingBackcolor) Then
 				frHeadingSample.StateCommon.Back.Color1 = dlg.Color
 				' Without gradients both gradient ends get the same colour, so the sample is drawn
 				' solid.
 				If Not cbGradients.Checked Then frHeadingSample.StateCommon.Back.Color2 = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "HeadingCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "HeadingCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			ElseIf sender.Equals(btnChooseEntryTextcolor) Then
 				lblEntryCell.ForeColor = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "EntryCellFore", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "EntryCellFore", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			ElseIf sender.Equals(btnChooseEntryBackcolor) Then
 				lblEntryCell.BackColor = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "EntryCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "EntryCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			ElseIf sender.Equals(btnChooseHolidaysBackcolor) Then
 				lblHolidaysCell.BackColor = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "HolidayCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "HolidayCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			ElseIf sender.Equals(btnChooseColorSaText) Then
 				lblSaCell.ForeColor = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "SaCellFore", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "SaCellFore", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			ElseIf sender.Equals(btnChooseColorSaBack) Then
 				lblSaCell.BackColor = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "SaCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "SaCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			ElseIf sender.Equals(btnChooseColorSoText) Then
 				lblSoCell.ForeColor = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "SoCellFore", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "SoCellFore", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			ElseIf sender.Equals(btnChooseColorSoBack) Then
 				lblSoCell.BackColor = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "SoCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "SoCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			ElseIf sender.Equals(btnChooseColorMoFrText) Then
 				lblMoFrCell.ForeColor = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "MoFrCellFore", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "MoFrCellFore", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			ElseIf sender.Equals(btnChooseColorMoFrBack) Then
 				lblMoFrCell.BackColor = dlg.Color
-				SaveSetting("DranoNia", "XlJahresplan", "MoFrCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
+				SaveSetting(txtApp, txtSect, "MoFrCellBack", System.Drawing.ColorTranslator.ToOle(dlg.Color))
 			End If
 		End If
 		dlg = Nothing
@@ -268,14 +268,14 @@ Partial Public Class frmMain
 				clEntryFont.Text = clBaseFont.Text
 				lblSaCell.Font = New Drawing.Font(fNew, lblSaCell.Font.Style)
 				lblSoCell.Font = New Drawing.Font(fNew, lblSoCell.Font.Style)
-				SaveSetting("DranoNia", "XlJahresplan", "BaseFont", clBaseFont.Text)
+				SaveSetting(txtApp, txtSect, "BaseFont", clBaseFont.Text)
 			End If
 		ElseIf sender.Equals(clHeadingFont) Then
 			lblHeadingCell.Font = New System.Drawing.Font(clHeadingFont.Text, lblHeadingCell.Font.Size, lblHeadingCell.Font.Style)
-			If Not Startup Then SaveSetting("DranoNia", "XlJahresplan", "HeadingFont", clHeadingFont.Text)
+			If Not Startup Then SaveSetting(txtApp, txtSect, "HeadingFont", clHeadingFont.Text)
 		Else
 			lblEntryCell.Font = New System.Drawing.Font(clEntryFont.Text, lblEntryCell.Font.Size, lblEntryCell.Font.Style)
-			If Not Startup Then SaveSetting("DranoNia", "XlJahresplan", "EntryFont", clEntryFont.Text)
+			If Not Startup Then SaveSetting(txtApp, txtSect, "EntryFont", clEntryFont.Text)
 		End If
 		If Not Startup And btnPreview.Checked = ButtonCheckState.Checked Then
 			Dim wsCurr As Excel.Worksheet = wsPreview
@@ -291,10 +291,10 @@ Partial Public Class frmMain
 			' The size text must parse as a number. The list index is saved, not the point size,
 			' so loading the setting must set the index.
 			lblHeadingCell.Font = New System.Drawing.Font(clHeadingFont.Text, CSng(clHeadingSize.Text), lblHeadingCell.Font.Style)
-			If Not Startup Then SaveSetting("DranoNia", "XlJahresplan", "HeadingSize", clHeadingSize.SelectedIndex)
+			If Not Startup Then SaveSetting(txtApp, txtSect, "HeadingSize", clHeadingSize.SelectedIndex)
 		Else
 			lblEntryCell.Font = New System.Drawing.Font(clEntryFont.Text, CSng(clEntrySize.Text), lblEntryCell.Font.Style)
-			If Not Startup Then SaveSetting("DranoNia", "XlJahresplan", "EntrySize", clEntrySize.SelectedIndex)
+			If Not Startup Then SaveSetting(txtApp, txtSect, "EntrySize", clEntrySize.SelectedIndex)
 		End If
 	End Sub
 
@@ -380,19 +380,19 @@ Partial Public Class frmMain
 
 		If sender.Name.Contains("Heading") Then
 			' All three flags of the group are saved together as "1" or "0".
-			SaveSetting("DranoNia", "XlJahresplan", "HeadingBold", IIf(cbHeadingBold.Checked, "1", "0"))
-			SaveSetting("DranoNia", "XlJahresplan", "HeadingItalic", IIf(cbHeadingItalic.Checked, "1", "0"))
-			SaveSetting("DranoNia", "XlJahresplan", "HeadingUnderline", IIf(cbHeadingUnderline.Checked, "1", "0"))
+			SaveSetting(txtApp, txtSect, "HeadingBold", IIf(cbHeadingBold.Checked, "1", "0"))
+			SaveSetting(txtApp, txtSect, "HeadingItalic", IIf(cbHeadingItalic.Checked, "1", "0"))
+			SaveSetting(txtApp, txtSect, "HeadingUnderline", IIf(cbHeadingUnderline.Checked, "1", "0"))
 		ElseIf sender.Name.Contains("Entry") Then
-			SaveSetting("DranoNia", "XlJahresplan", "EntryBold", IIf(cbEntryBold.Checked, "1", "0"))
-			SaveSetting("DranoNia", "XlJahresplan", "EntryItalic", IIf(cbEntryItalic.Checked, "1", "0"))
-			SaveSetting("DranoNia", "XlJahresplan", "EntryUnderline", IIf(cbEntryUnderline.Checked, "1", "0"))
+			SaveSetting(txtApp, txtSect, "EntryBold", IIf(cbEntryBold.Checked, "1", "0"))
+			SaveSetting(txtApp, txtSect, "EntryItalic", IIf(cbEntryItalic.Checked, "1", "0"))
+			SaveSetting(txtApp, txtSect, "EntryUnderline", IIf(cbEntryUnderline.Checked, "1", "0"))
 		ElseIf sender.Equals(cbSaBold) Then
-			SaveSetting("DranoNia", "XlJahresplan", "SaBold", IIf(cbSaBold.Checked, "1", "0"))
+			SaveSetting(txtApp, txtSect, "SaBold", IIf(cbSaBold.Checked, "1", "0"))
 		ElseIf sender.Equals(cbSoBold) Then
-			SaveSetting("DranoNia", "XlJahresplan", "SoBold", IIf(cbSoBold.Checked, "1", "0"))
+			SaveSetting(txtApp, txtSect, "SoBold", IIf(cbSoBold.Checked, "1", "0"))
 		ElseIf sender.Equals(cbMoFrBold) Then
-			SaveSetting("DranoNia", "XlJahresplan", "MoFrBold", IIf(cbMoFrBold.Checked, "1", "0"))
+			SaveSetting(txtApp, txtSect, "MoFrBold", IIf(cbMoFrBold.Checked, "1", "0"))
 		End If
 	End Sub
 
@@ -404,7 +404,7 @@ Partial Public Class frmMain
 
 	Private Sub cbKWs_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles cbKWs.CheckedChanged
 		If Startup Then Exit Sub
-		SaveSetting("DranoNia", "XlJahresplan", "WithKWs", IIf(cbKWs.Checked, "1", "0"))
+		SaveSetting(txtApp, txtSect, "WithKWs", IIf(cbKWs.Checked, "1", "0"))
 		If btnPreview.Checked = ButtonCheckState.Checked Then
 			' Week numbers use the smaller umKWs update instead of a full refill.
 			FillSheet(eUpdateMode.umKWs)
@@ -413,7 +413,7 @@ Partial Public Class frmMain
 
 	Private Sub cbDatesInCells_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles cbDatesInCells.CheckedChanged
 		If Startup Then Exit Sub
-		SaveSetting("DranoNia", "XlJahresplan", "DatesInCells", IIf(cbDatesInCells.Checked, "1", "0"))
+		SaveSetting(txtApp, txtSect, "DatesInCells", IIf(cbDatesInCells.Checked, "1", "0"))
 		If btnPreview.Checked = ButtonCheckState.Checked Then
 			FillSheet(eUpdateMode.umAlles)
 		End If
@@ -434,7 +434,7 @@ Partial Public Class frmMain
 		' Enabling runs before this exit, so the restored state is shown at startup without being
 		' saved again.
 		If Startup Then Exit Sub
-		SaveSetting("DranoNia", "XlJahresplan", "WithHeading", IIf(cbHeading.Checked, "1", "0"))
+		SaveSetting(txtApp, txtSect, "WithHeading", IIf(cbHeading.Checked, "1", "0"))
 	End Sub
 
 #End Region ' rgMore

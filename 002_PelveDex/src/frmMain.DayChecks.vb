@@ -70,19 +70,19 @@ Partial Public Class frmMain
         ' While Startup is True nothing is written, so filling the form from stored values does
         ' not write them straight back. SaveSetting stores the value per user under the
         ' DranoNia/XlJahresplan section.
-        If Startup = False Then SaveSetting("DranoNia", "XlJahresplan", "HolidayCellBack", arrTColors(ThemeMainIdx, 4).clrRGB)
+        If Startup = False Then SaveSetting(txtApp, txtSect, "HolidayCellBack", arrTColors(ThemeMainIdx, 4).clrRGB)
 
         '- Samstag:
         lblSaCell.BackColor = System.Drawing.ColorTranslator.FromOle(arrTColors(ThemeMainIdx, 2).clrRGB)
-        If Startup = False Then SaveSetting("DranoNia", "XlJahresplan", "SaCellBack", arrTColors(ThemeMainIdx, 2).clrRGB)
+        If Startup = False Then SaveSetting(txtApp, txtSect, "SaCellBack", arrTColors(ThemeMainIdx, 2).clrRGB)
 
         '- Sonntag:
         lblSoCell.BackColor = System.Drawing.ColorTranslator.FromOle(arrTColors(ThemeMainIdx, 3).clrRGB)
-        If Startup = False Then SaveSetting("DranoNia", "XlJahresplan", "SoCellBack", arrTColors(ThemeMainIdx, 3).clrRGB)
+        If Startup = False Then SaveSetting(txtApp, txtSect, "SoCellBack", arrTColors(ThemeMainIdx, 3).clrRGB)
 
         '- Montag - Freitag:
         lblMoFrCell.BackColor = System.Drawing.ColorTranslator.FromOle(arrTColors(ThemeMainIdx, 3).clrRGB)
-        If Startup = False Then SaveSetting("DranoNia", "XlJahresplan", "MoFrCellBack", arrTColors(ThemeMainIdx, 3).clrRGB)
+        If Startup = False Then SaveSetting(txtApp, txtSect, "MoFrCellBack", arrTColors(ThemeMainIdx, 3).clrRGB)
 
         '- Kopf:
         frHeadingSample.StateCommon.Back.Color1 = System.Drawing.ColorTranslator.FromOle(ThemeMainColor)
@@ -108,16 +108,16 @@ Partial Public Class frmMain
                 lblMoFrCell.ForeColor = System.Drawing.Color.Black
         End Select
         If Startup = False Then
-            Call SaveSetting("DranoNia", "XlJahresplan", "HeadingCellBack", ThemeMainColor)
-            Call SaveSetting("DranoNia", "XlJahresplan", "HeadingCellFore", System.Drawing.ColorTranslator.ToOle(lblHeadingCell.ForeColor))
-            Call SaveSetting("DranoNia", "XlJahresplan", "SaCellFore", System.Drawing.ColorTranslator.ToOle(lblSaCell.ForeColor))
-            Call SaveSetting("DranoNia", "XlJahresplan", "SoCellFore", System.Drawing.ColorTranslator.ToOle(lblSoCell.ForeColor))
-            Call SaveSetting("DranoNia", "XlJahresplan", "MoFrCellFore", System.Drawing.ColorTranslator.ToOle(lblMoFrCell.ForeColor))
+            Call SaveSetting(txtApp, txtSect, "HeadingCellBack", ThemeMainColor)
+            Call SaveSetting(txtApp, txtSect, "HeadingCellFore", System.Drawing.ColorTranslator.ToOle(lblHeadingCell.ForeColor))
+            Call SaveSetting(txtApp, txtSect, "SaCellFore", System.Drawing.ColorTranslator.ToOle(lblSaCell.ForeColor))
+            Call SaveSetting(txtApp, txtSect, "SoCellFore", System.Drawing.ColorTranslator.ToOle(lblSoCell.ForeColor))
+            Call SaveSetting(txtApp, txtSect, "MoFrCellFore", System.Drawing.ColorTranslator.ToOle(lblMoFrCell.ForeColor))
         End If
 
         '- Blattfarben:
         frTabColorSample.StateCommon.Back.Color1 = System.Drawing.ColorTranslator.FromOle(arrTColors(ThemeMainIdx, 4).clrRGB)
-        If Startup = False Then SaveSetting("DranoNia", "XlJahresplan", "TabColor", arrTColors(ThemeMainIdx, 4).clrRGB)
+        If Startup = False Then SaveSetting(txtApp, txtSect, "TabColor", arrTColors(ThemeMainIdx, 4).clrRGB)
 
     End Sub
 #End Region
@@ -136,7 +136,7 @@ Partial Public Class frmMain
 
         Dim blnWork As Boolean
         Dim idx As Integer
-        Dim utdx As Integer
+        Dim idxTermin As Integer
 
         On Error Resume Next
 
@@ -162,36 +162,36 @@ Partial Public Class frmMain
                 Dim sF As String = arrFerien(idx).Termine
                 ' Termine is a comma-separated list. Each item is either a single date or a range
                 ' written as "start-end".
-                Dim vXE As Object = Split(sF, ",")
+                Dim arrTermine As Object = Split(sF, ",")
 
                 ' für jeden Ferienbereich gibt es i.d.R. zwei Termine:
-                For utdx = 0 To UBound(vXE)
+                For idxTermin = 0 To UBound(arrTermine)
 
                     ' The item is split on "-", so a date format that itself contains hyphens
                     ' would not parse as a range. Both range ends count as inside.
-                    If InStr(vXE(utdx), "-") Then  'Wenn Bereich: Start-Ende
+                    If InStr(arrTermine(idxTermin), "-") Then  'Wenn Bereich: Start-Ende
 
                         ' Assigning the text to a Date converts it using the current culture's
                         ' date format.
-                        dbStart = Split(vXE(utdx), "-")(0)
-                        dbEnd = Split(vXE(utdx), "-")(1)
+                        dbStart = Split(arrTermine(idxTermin), "-")(0)
+                        dbEnd = Split(arrTermine(idxTermin), "-")(1)
                         If dtDate >= dbStart And dtDate <= dbEnd Then
                             blnWork = True
                         End If
 
                     Else 'wenn nur ein einzelner Termin
-                        If IsDate(vXE(utdx)) AndAlso dtDate = CDate(vXE(utdx)) Then
+                        If IsDate(arrTermine(idxTermin)) AndAlso dtDate = CDate(arrTermine(idxTermin)) Then
                             blnWork = True
                         End If
                     End If
                     If blnWork = True Then
                         ' The first match wins. The result is the name, the state, a comma, a line
                         ' feed and the matching item text.
-                        sfName = arrFerien(idx).Bezeichnung & " " & arrFerien(idx).Bundesland & ", " & vbLf & vXE(utdx)
+                        sfName = arrFerien(idx).Bezeichnung & " " & arrFerien(idx).Bundesland & ", " & vbLf & arrTermine(idxTermin)
                         Exit For
                     End If
 
-                Next utdx
+                Next idxTermin
             End If
             If blnWork = True Then Exit For
         Next idx
@@ -209,9 +209,9 @@ Partial Public Class frmMain
     Public Function FeiertageCheck(ByVal dtDate As Date) As String
 
         Dim idx As Integer
-        Dim utdx As Integer
+        Dim idxTermin As Integer
         Dim sF As String
-        Dim vXE As Object
+        Dim arrTermine As Object
         Dim blnWork As Boolean
         Dim sfName As String
 
@@ -235,22 +235,22 @@ Partial Public Class frmMain
             ' Public holidays are not filtered by state, and each item is a single date with no
             ' ranges.
             sF = arrFeiertage(idx).Termin
-            vXE = Split(sF, ",")
+            arrTermine = Split(sF, ",")
 
-            For utdx = 0 To UBound(vXE)
+            For idxTermin = 0 To UBound(arrTermine)
 
-                If IsDate(vXE(utdx)) AndAlso dtDate = CDate(vXE(utdx)) Then
+                If IsDate(arrTermine(idxTermin)) AndAlso dtDate = CDate(arrTermine(idxTermin)) Then
                     blnWork = True
                 End If
 
                 If blnWork = True Then
                     ' The first match wins. The result is the name, a comma, a line feed and the
                     ' matching date text.
-                    sfName = arrFeiertage(idx).Bezeichnung & ", " & vbLf & vXE(utdx)
+                    sfName = arrFeiertage(idx).Bezeichnung & ", " & vbLf & arrTermine(idxTermin)
                     Exit For
                 End If
 
-            Next utdx
+            Next idxTermin
             If blnWork = True Then Exit For
 
         Next idx

@@ -31,7 +31,7 @@ Partial Public Class frmMain
             Call FerienLaden(Country)
             Call FeiertageLaden(Country, CurrYear)
         End If
-        SaveSetting("DranoNia", "XlJahresplan", "WithRedLetterDays", IIf(cbFeiertage.Checked, "1", "0"))
+        SaveSetting(txtApp, txtSect, "WithRedLetterDays", IIf(cbFeiertage.Checked, "1", "0"))
     End Sub
 
     Private Sub cbFerien_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbFerien.CheckedChanged
@@ -60,7 +60,7 @@ Partial Public Class frmMain
             Call FerienLaden(Country)
             Call FeiertageLaden(Country, CurrYear)
         End If
-        SaveSetting("DranoNia", "XlJahresplan", "MarkHolidays", IIf(cbFerien.Checked, "1", "0"))
+        SaveSetting(txtApp, txtSect, "MarkHolidays", IIf(cbFerien.Checked, "1", "0"))
     End Sub
 
     Private Sub cbSpecialDays_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSa.CheckedChanged, _
@@ -102,13 +102,13 @@ Partial Public Class frmMain
         cbSoBold.Enabled = cbSo.Checked
 
         If Startup Then Exit Sub
-        SaveSetting("DranoNia", "XlJahresplan", "MarkDays", Value)
+        SaveSetting(txtApp, txtSect, "MarkDays", Value)
     End Sub
 
     Private Sub cbMonatKurz_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbMonatKurz.CheckedChanged
         If Startup Then Exit Sub
 
-        SaveSetting("DranoNia", "XlJahresplan", "MonthShort", IIf(cbMonatKurz.Checked, "1", "0"))
+        SaveSetting(txtApp, txtSect, "MonthShort", IIf(cbMonatKurz.Checked, "1", "0"))
         ' A preview redraw is limited to the month headings.
         If btnPreview.Checked = 1 Then Call FillSheet(eUpdateMode.umMonate)
     End Sub
@@ -129,7 +129,7 @@ Partial Public Class frmMain
 
         ' The region is stored per country, e.g. "DE/SubCountry", so switching country keeps each
         ' country's own choice.
-        SaveSetting("DranoNia", "XlJahresplan", Country & "/SubCountry", clBundesland.Text)
+        SaveSetting(txtApp, txtSect, Country & "/SubCountry", clBundesland.Text)
     End Sub
 
     Private Sub cbGradients_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGradients.CheckedChanged
@@ -143,7 +143,7 @@ Partial Public Class frmMain
         frHeadingSample.StateCommon.Back.Color2 = IIf(cbGradients.Checked, Color.White, frHeadingSample.StateCommon.Back.Color1)
         If Startup Then Exit Sub
 
-        SaveSetting("DranoNia", "XlJahresplan", "DoGradients", IIf(cbGradients.Checked, "1", "0"))
+        SaveSetting(txtApp, txtSect, "DoGradients", IIf(cbGradients.Checked, "1", "0"))
         ' Gradient fills need Excel version 12 or later, so older versions only save the setting.
         If btnPreview.Checked = 1 And GetApplicationVersion() > 11 Then
             Call DoEvents()
@@ -317,7 +317,7 @@ Partial Public Class frmMain
             Call DoEvents()
         End If
         ' The theme is saved even when no preview is open.
-        SaveSetting("DranoNia", "XlJahresplan", "Schema", CStr(ThemeMainIdx))
+        SaveSetting(txtApp, txtSect, "Schema", CStr(ThemeMainIdx))
     End Sub
 
     ''' <summary>

@@ -17,8 +17,6 @@ Imports ComponentFactory.Krypton.Navigator
 
 Imports PelveDex.modExcel
 Imports PelveDex.modZenroRel
-Imports PelveDex.modCommon
-Imports PelveDex.ModuleWndProcEvents
 Imports PelveDex.modKrypton
 Imports PelveDex.modXlJahresplan
 
@@ -95,7 +93,7 @@ Partial Public Class frmMain
 
         Call GetThemeColors()
 
-        Dim Schema As String = GetSetting("DranoNia", "XlJahresplan", "Schema", "10")
+        Dim Schema As String = GetSetting(txtApp, txtSect, "Schema", "10")
         ' Val gives 0 for non-numeric text. A value above 255 makes CByte fail, and ThemeMainIdx
         ' is then left unchanged.
         ThemeMainIdx = CByte(Val(Schema))
@@ -115,9 +113,9 @@ Partial Public Class frmMain
         CloneComboBox(Me.clBaseFont, Me.clEntryFont)
 
         ' With no saved base font, the font of A1 in the active Excel application is used.
-        Me.clBaseFont.Text = GetSetting("DranoNia", "XlJahresplan", "BaseFont", gobjExcel.Range("A1").Font.Name)
-        Me.clHeadingFont.Text = GetSetting("DranoNia", "XlJahresplan", "HeadingFont", "Tahoma")
-        Me.clEntryFont.Text = GetSetting("DranoNia", "XlJahresplan", "EntryFont", "Tahoma")
+        Me.clBaseFont.Text = GetSetting(txtApp, txtSect, "BaseFont", gobjExcel.Range("A1").Font.Name)
+        Me.clHeadingFont.Text = GetSetting(txtApp, txtSect, "HeadingFont", "Tahoma")
+        Me.clEntryFont.Text = GetSetting(txtApp, txtSect, "EntryFont", "Tahoma")
 
         With clHeadingSize
             .Items.Clear()
@@ -130,7 +128,7 @@ Partial Public Class frmMain
             .Items.Add("16")
             .Items.Add("18")
             ' The stored value is a list index, not a point size. The default 5 selects "14".
-            .SelectedIndex = Val(GetSetting("DranoNia", "XlJahresplan", "HeadingSize", "5"))
+            .SelectedIndex = Val(GetSetting(txtApp, txtSect, "HeadingSize", "5"))
         End With
 
         With clEntrySize
@@ -142,10 +140,10 @@ Partial Public Class frmMain
             .Items.Add("10")
             .Items.Add("11")
             ' The default index 2 selects "8".
-            .SelectedIndex = Val(GetSetting("DranoNia", "XlJahresplan", "EntrySize", "2"))
+            .SelectedIndex = Val(GetSetting(txtApp, txtSect, "EntrySize", "2"))
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "Orientation", "obVertical")
+        With GetSetting(txtApp, txtSect, "Orientation", "obVertical")
             If .ToString = "obVertical" Then
                 obVertical.Checked = True
             Else
@@ -153,23 +151,23 @@ Partial Public Class frmMain
             End If
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "MonthShort", "0")
+        With GetSetting(txtApp, txtSect, "MonthShort", "0")
             cbMonatKurz.Checked = (.ToString = "1")
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "WithKWs", "0")
+        With GetSetting(txtApp, txtSect, "WithKWs", "0")
             cbKWs.Checked = (.ToString = "1")
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "DatesInCells", "1")
+        With GetSetting(txtApp, txtSect, "DatesInCells", "1")
             cbDatesInCells.Checked = (.ToString = "1")
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "DoGradients", "1")
+        With GetSetting(txtApp, txtSect, "DoGradients", "1")
             cbGradients.Checked = (.ToString = "1") And GetApplicationVersion() > 11
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "SheetName", "Jahresplan " & (Year(Now) + 1).ToString)
+        With GetSetting(txtApp, txtSect, "SheetName", "Jahresplan " & (Year(Now) + 1).ToString)
             txtSheetName.Text = .ToString
         End With
 
@@ -191,84 +189,84 @@ Partial Public Class frmMain
             End If
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "TabColor", QBColor(15))
+        With GetSetting(txtApp, txtSect, "TabColor", QBColor(15))
             ' Colours are stored as OLE colour numbers and read back with Val and FromOle.
             frTabColorSample.StateCommon.Back.Color1 = ColorTranslator.FromOle(Val(.ToString))
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "WithHeading", "1")
+        With GetSetting(txtApp, txtSect, "WithHeading", "1")
             cbHeading.Checked = (.ToString = "1")
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "HeadingText", "Jahresplan " & (Year(Now) + 1).ToString)
+        With GetSetting(txtApp, txtSect, "HeadingText", "Jahresplan " & (Year(Now) + 1).ToString)
             txtHeading.Text = .ToString
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "HeadingCellFore", QBColor(0))
+        With GetSetting(txtApp, txtSect, "HeadingCellFore", QBColor(0))
             lblHeadingCell.ForeColor = ColorTranslator.FromOle(Val(.ToString))
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "HeadingCellBack", ThemeMainColor)
+        With GetSetting(txtApp, txtSect, "HeadingCellBack", ThemeMainColor)
             frHeadingSample.StateCommon.Back.Color1 = ColorTranslator.FromOle(Val(.ToString))
             ' This must follow the restore of cbGradients. The second colour is white only when
             ' gradients are on; otherwise it is a solid fill.
             frHeadingSample.StateCommon.Back.Color2 = IIf(cbGradients.Checked, Color.White, frHeadingSample.StateCommon.Back.Color1)
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "HeadingBold", 0)
+        With GetSetting(txtApp, txtSect, "HeadingBold", 0)
             cbHeadingBold.Checked = (.ToString = "1")
             cbBIU_Click(Me.cbHeadingBold, Nothing)
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "HeadingItalic", 0)
+        With GetSetting(txtApp, txtSect, "HeadingItalic", 0)
             cbHeadingItalic.Checked = (.ToString = "1")
             cbBIU_Click(Me.cbHeadingItalic, Nothing)
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "HeadingUnderline", 0)
+        With GetSetting(txtApp, txtSect, "HeadingUnderline", 0)
             cbHeadingUnderline.Checked = (.ToString = "1")
             cbBIU_Click(Me.cbHeadingUnderline, Nothing)
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "WithRedLetterDays", "0")
+        With GetSetting(txtApp, txtSect, "WithRedLetterDays", "0")
             cbFeiertage.Checked = (.ToString = "1")
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "EntryBold", 0)
+        With GetSetting(txtApp, txtSect, "EntryBold", 0)
             cbEntryBold.Checked = (.ToString = "1")
             cbBIU_Click(Me.cbEntryBold, Nothing)
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "EntryItalic", 0)
+        With GetSetting(txtApp, txtSect, "EntryItalic", 0)
             cbEntryItalic.Checked = (.ToString = "1")
             cbBIU_Click(Me.cbEntryItalic, Nothing)
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "EntryUnderline", 0)
+        With GetSetting(txtApp, txtSect, "EntryUnderline", 0)
             cbEntryUnderline.Checked = (.ToString = "1")
             cbBIU_Click(Me.cbEntryUnderline, Nothing)
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "EntryCellFore", QBColor(0))
+        With GetSetting(txtApp, txtSect, "EntryCellFore", QBColor(0))
             lblEntryCell.ForeColor = ColorTranslator.FromOle(Val(.ToString))
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "EntryCellBack", ColorTranslator.ToOle(Color.LightYellow))
+        With GetSetting(txtApp, txtSect, "EntryCellBack", ColorTranslator.ToOle(Color.LightYellow))
             lblEntryCell.BackColor = ColorTranslator.FromOle(Val(.ToString))
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "MarkHolidays", "0")
+        With GetSetting(txtApp, txtSect, "MarkHolidays", "0")
             cbFerien.Checked = (.ToString = "1")
         End With
 
         ' This depends on ThemeMainIdx, which was already set from the saved schema.
-        With GetSetting("DranoNia", "XlJahresplan", "HolidayCellBack", arrTColors(ThemeMainIdx, 4).clrRGB)
+        With GetSetting(txtApp, txtSect, "HolidayCellBack", arrTColors(ThemeMainIdx, 4).clrRGB)
             lblHolidaysCell.BackColor = ColorTranslator.FromOle(Val(.ToString))
         End With
 
         ' Marked days are stored as comma-separated two-letter weekday codes, such as the default
         ' "Sa, So". Entries are trimmed before matching.
-        With GetSetting("DranoNia", "XlJahresplan", "MarkDays", "Sa, So")
+        With GetSetting(txtApp, txtSect, "MarkDays", "Sa, So")
             ' An empty setting shows the unchecked icon. Split then yields one empty entry, which
             ' matches no box.
             pgSubSpecialDays.ImageSmall = IIf(.ToString = "", My.Resources.Unchecked, My.Resources.Checked)
@@ -301,42 +299,42 @@ Partial Public Class frmMain
             End If
         Next ddx
 
-        With GetSetting("DranoNia", "XlJahresplan", "SaBold", "1")
+        With GetSetting(txtApp, txtSect, "SaBold", "1")
             cbSaBold.Checked = (.ToString = "1")
             cbBIU_Click(Me.cbSaBold, Nothing)
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "SoBold", "1")
+        With GetSetting(txtApp, txtSect, "SoBold", "1")
             cbSoBold.Checked = (.ToString = "1")
             cbBIU_Click(Me.cbSoBold, Nothing)
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "SaCellFore", QBColor(12))
+        With GetSetting(txtApp, txtSect, "SaCellFore", QBColor(12))
             lblSaCell.ForeColor = ColorTranslator.FromOle(Val(.ToString))
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "SoCellFore", QBColor(12))
+        With GetSetting(txtApp, txtSect, "SoCellFore", QBColor(12))
             lblSoCell.ForeColor = ColorTranslator.FromOle(Val(.ToString))
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "SaCellBack", RGB(224, 224, 224))
+        With GetSetting(txtApp, txtSect, "SaCellBack", RGB(224, 224, 224))
             lblSaCell.BackColor = ColorTranslator.FromOle(Val(.ToString))
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "SoCellBack", ColorTranslator.ToOle(Color.Silver))
+        With GetSetting(txtApp, txtSect, "SoCellBack", ColorTranslator.ToOle(Color.Silver))
             lblSoCell.BackColor = ColorTranslator.FromOle(Val(.ToString))
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "MoFrCellFore", QBColor(12))
+        With GetSetting(txtApp, txtSect, "MoFrCellFore", QBColor(12))
             lblMoFrCell.ForeColor = ColorTranslator.FromOle(Val(.ToString))
         End With
 
-        With GetSetting("DranoNia", "XlJahresplan", "MoFrCellBack", ColorTranslator.ToOle(Color.Silver))
+        With GetSetting(txtApp, txtSect, "MoFrCellBack", ColorTranslator.ToOle(Color.Silver))
             lblMoFrCell.BackColor = ColorTranslator.FromOle(Val(.ToString))
         End With
 
         ' An unknown code selects none of the three country options.
-        Dim countryModeString As String = GetSetting("DranoNia", "XlJahresplan", "Country", "DE")
+        Dim countryModeString As String = GetSetting(txtApp, txtSect, "Country", "DE")
         If countryModeString = "DE" Then
             obGermany.Checked = True
         ElseIf countryModeString = "AT" Then
@@ -346,7 +344,7 @@ Partial Public Class frmMain
         End If
 
         ' With no saved region, the combo's current text is kept.
-        Dim subcountryString = GetSetting("DranoNia", "XlJahresplan", "SubCountry", clBundesland.Text)
+        Dim subcountryString = GetSetting(txtApp, txtSect, "SubCountry", clBundesland.Text)
         clBundesland.Text = subcountryString
 
         IFC = Nothing
@@ -416,12 +414,12 @@ Partial Public Class frmMain
         On Error Resume Next
 
         If Not wsPreview Is Nothing Then
-            Dim dxw As Boolean = gobjExcel.DisplayAlerts
+            Dim dispAlerts As Boolean = gobjExcel.DisplayAlerts
             ' Alerts are off so deleting the preview sheet asks no confirmation. The user's
             ' DisplayAlerts value is restored afterwards.
             gobjExcel.DisplayAlerts = False
             wsPreview.Delete()
-            gobjExcel.DisplayAlerts = dxw
+            gobjExcel.DisplayAlerts = dispAlerts
             ' Cleared so a later cancel does not try to delete the same sheet again.
             wsPreview = Nothing
         End If

@@ -36,7 +36,7 @@ Module modKrypton
         Dim lTheme As Integer
         Dim aCtl As Control
 
-        sx = GetSetting("DranoNia", "XlJahresplan", "PaletteMode", "-1")
+        sx = GetSetting(txtApp, txtSect, "PaletteMode", "-1")
 
         ' "-1" means no choice is saved, so the look is derived from the running Office version.
         If sx = "-1" Then
@@ -99,7 +99,7 @@ Module modKrypton
         If Not aPanel Is Nothing Then
 
             aPanel.StateNormal.Color2 = Color.White
-            sx = GetSetting("DranoNia", "XlJahresplan", "Gradient", "-1")
+            sx = GetSetting(txtApp, txtSect, "Gradient", "-1")
 
             ' With no saved choice, gradient code 4 (style 26) is used.
             If sx = "-1" Then sx = "4"
@@ -127,13 +127,13 @@ Module modKrypton
 
                 End Select
                 ' The angle is in degrees. The default is -135.
-                sx = GetSetting("DranoNia", "XlJahresplan", "GradientAngle", "-135")
+                sx = GetSetting(txtApp, txtSect, "GradientAngle", "-135")
                 .StateNormal.ColorAngle = Val(sx)
             End With
 
         End If
 
-        sx = GetSetting("DranoNia", "XlJahresplan", "TaskpanesPalette", "0")
+        sx = GetSetting(txtApp, txtSect, "TaskpanesPalette", "0")
 
         ' Code 0 follows the form's own palette mode. Code 10, SparklePurple, is offered only for
         ' the side panes.

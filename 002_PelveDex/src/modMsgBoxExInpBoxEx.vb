@@ -63,8 +63,8 @@ Module modMsgBoxExInpBoxEx
 
             ' Without an install path, or without the wave file in it, the system beep is used
             ' instead.
-            strXlPfad = GetSetting("DranoNia", _
-                                   "XlJahresplan", _
+            strXlPfad = GetSetting(txtApp, _
+                                   txtSect, _
                                    "InstallPath", _
                                    "")
             If strXlPfad <> "" Then
@@ -177,8 +177,8 @@ Module modMsgBoxExInpBoxEx
                 .CancelButton = objControl
             End If
 
-            strXlPfad = GetSetting("DranoNia", _
-                                   "XlJahresplan", _
+            strXlPfad = GetSetting(txtApp, _
+                                   txtSect, _
                                    "InstallPath", _
                                    "")
             If strXlPfad <> "" Then

@@ -161,7 +161,7 @@ Module modXlJahresplan
 Public Sub FeiertageLaden(strLand As String, intYear As Integer)
 
     Dim lngIdx As Integer
-    Dim belloc As Object = Nothing
+    Dim arrINICodes As Object = Nothing
     Dim strDatum As String
     Dim strTemp() As String
 
@@ -189,27 +189,27 @@ Public Sub FeiertageLaden(strLand As String, intYear As Integer)
     ReDim arrFeiertage(cntFeiertage)
 
     '--- Use from INI or external File ---
-    Feiertage.ReadINICode(strLand, belloc, 0)
+    Feiertage.ReadINICode(strLand, arrINICodes, 0)
 
     '--- Check Laneinstellungen ---
-    If belloc(0) <> "" Then
+    If arrINICodes(0) <> "" Then
     
         '--- Split ---
-        Feiertage.SplitINICode(belloc, intYear)
+        Feiertage.SplitINICode(arrINICodes, intYear)
         
         '--- Sort Feiertage by Datum ---
-        Feiertage.ShellSort2DArray(belloc, 1, False)
+        Feiertage.ShellSort2DArray(arrINICodes, 1, False)
     
         '--- Filter by Date
-        For lngIdx = 0 To UBound(belloc)
+        For lngIdx = 0 To UBound(arrINICodes)
     
             ' The first two characters of column 1 are read as the month and the last two as the
             ' day. A value starting "12" and ending "25" in 2024 yields "25.12.2024". The year is
             ' not padded.
             ReDim strTemp(4)
-            strTemp(0) = Right(belloc(lngIdx, 1), 2)
+            strTemp(0) = Right(arrINICodes(lngIdx, 1), 2)
             strTemp(1) = "."
-            strTemp(2) = Left(belloc(lngIdx, 1), 2)
+            strTemp(2) = Left(arrINICodes(lngIdx, 1), 2)
             strTemp(3) = "."
             strTemp(4) = intYear
             strDatum = Join(strTemp, "")
@@ -219,7 +219,7 @@ Public Sub FeiertageLaden(strLand As String, intYear As Integer)
             With arrFeiertage(cntFeiertage)
                 .Land = strLand
                 .Bundesland = "*"
-                .Bezeichnung = belloc(lngIdx, 0)
+                .Bezeichnung = arrINICodes(lngIdx, 0)
                 .Termin = strDatum
             End With
         Next lngIdx

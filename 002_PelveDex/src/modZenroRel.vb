@@ -211,7 +211,7 @@ Module modZenroRel
 
         On Error Resume Next
 
-        strVers = IIf(CurrLang = 0, "DranoNia Jahresplan", "DranoNia Jahresplan")
+        strVers = IIf(CurrLang = 0, txtTitel_0, txtTitel_1)
 
         If LightVers Then
             strVers = strVers & "/Light"
@@ -232,14 +232,14 @@ Module modZenroRel
             strVers = strVers & IIf(CurrLang = 0, " (E)", " (S)")
         End If
 
-        txtTitel = strVers & " v" & "3.00"
+        txtTitel = strVers & " " & txtVers
 
 
         txtTitel = Replace(txtTitel, "&&", "&")
 
-        txtCmdBar = (IIf(CurrLang = 0, "DranoNia Jahresplan", "DranoNia Jahresplan"))
+        txtCmdBar = IIf(CurrLang = 0, txtCmdBar_0, txtCmdBar_1)
 
-        txtProgName = (IIf(CurrLang = 0, "Jahresplan", "Jahtresplan"))
+        txtProgName = IIf(CurrLang = 0, txtProgName_0, txtProgName_1)
 
         txtProgName = Replace(txtProgName, "&&", "&")
 
@@ -500,7 +500,7 @@ Module modZenroRel
 
         Dim strLOGPath As String
         Dim strLOG As String = AppDataPath()
-        strLogPath = strLOG & "ErrorLOG.txt"
+        strLogPath = strLOG & LOGFile
         If strMsg = "del" Then
             Kill(strLogPath)
         Else
@@ -581,7 +581,7 @@ Module modZenroRel
 
         On Error Resume Next
 
-        strInfo = GetSetting("DranoNia", "XlJahresplan", "Doku", "")
+        strInfo = GetSetting(txtApp, txtSect, "Doku", "")
 
         WriteLOG("HKCU/Doku: " & strInfo)
 

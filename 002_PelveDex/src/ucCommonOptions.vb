@@ -50,7 +50,7 @@ Public Class ucCommonOptions
 
         ' "-1" means nothing has been saved yet, so the palette defaults to the host application's
         ' version and theme.
-        strTemp = GetSetting("DranoNia", "XlJahresplan", "PaletteMode", "-1")
+        strTemp = GetSetting(txtApp, txtSect, "PaletteMode", "-1")
         If strTemp = "-1" Then
             Select Case GetApplicationVersion()
                 Case 10
@@ -71,14 +71,14 @@ Public Class ucCommonOptions
         End If
         clPaletteMode.SelectedIndex = Val(strTemp)
 
-        strTemp = GetSetting("DranoNia", "XlJahresplan", "Gradient", "-1")
+        strTemp = GetSetting(txtApp, txtSect, "Gradient", "-1")
         ' With no saved value, gradient index 4 ("Variante 4") is used.
         If strTemp = "-1" Then strTemp = "4"
         clGradients.SelectedIndex = Val(strTemp)
 
-        strTemp = GetSetting("DranoNia", "XlJahresplan", "GradientAngle", "-135")
+        strTemp = GetSetting(txtApp, txtSect, "GradientAngle", "-135")
 
-        strTemp = GetSetting("DranoNia", "XlJahresplan", "TaskpanesPalette", "-1")
+        strTemp = GetSetting(txtApp, txtSect, "TaskpanesPalette", "-1")
         If strTemp = "-1" Then
             Select Case clPaletteMode.SelectedIndex
                 Case 0
@@ -113,11 +113,11 @@ Public Class ucCommonOptions
         End If
 
         ' The colour is stored as its ARGB integer in text form. The default is Moccasin.
-        strTemp = GetSetting("DranoNia", "XlJahresplan", "SelectTextColor", CStr(System.Drawing.Color.Moccasin.ToArgb))
+        strTemp = GetSetting(txtApp, txtSect, "SelectTextColor", CStr(System.Drawing.Color.Moccasin.ToArgb))
         clrbtnTextboxes.SelectedColor = Color.FromArgb(Int(Val(strTemp)))
         txtTest.StateActive.Back.Color1 = SelectTextColor
 
-        strTemp = GetSetting("DranoNia", "XlJahresplan", "CurrLang", "0")
+        strTemp = GetSetting(txtApp, txtSect, "CurrLang", "0")
         ' 0 selects German, and any other value selects English.
         CurrLang = Val(strTemp)
         If CurrLang = 0 Then
@@ -126,19 +126,19 @@ Public Class ucCommonOptions
             rbEnglish.Checked = True
         End If
 
-        strTemp = GetSetting("DranoNia", "XlJahresplan", "DoProto", "0")
+        strTemp = GetSetting(txtApp, txtSect, "DoProto", "0")
         ' Only "1" turns logging on. Any other stored value turns it off.
-        DoProto = CBool(strTemp = "1")
+        DoProto = (strTemp = "1")
         cbDoProto.Checked = DoProto
         ' The tooltip shows the full log path, while the label shows only the file name.
-        ttForm.SetToolTip(Me.lblLOGPath, AppDataPath() & "ErrorLOG.txt")
-        Me.lblLOGPath.Text = "ErrorLOG.txt"
+        ttForm.SetToolTip(Me.lblLOGPath, AppDataPath() & LOGFile)
+        Me.lblLOGPath.Text = LOGFile
 
-        strTemp = GetSetting("DranoNia", "XlJahresplan", "ShowQuickInfos", "1")
-        DoQuickInfos = CBool(strTemp = "1")
+        strTemp = GetSetting(txtApp, txtSect, "ShowQuickInfos", "1")
+        DoQuickInfos = (strTemp = "1")
         Me.cbShowQuickInfos.Checked = DoQuickInfos
         ' QuickInfos default to "1", so tooltips are active unless "0" has been saved.
-        ttForm.Active = CBool(strTemp = "1")
+        ttForm.Active = (strTemp = "1")
 
         Startup = False
     End Sub
@@ -153,7 +153,7 @@ Public Class ucCommonOptions
         ' Nothing is saved or retitled when the same language is clicked again.
         If newCurrLang <> CurrLang Then ' Sprache hat sich geändert...
             CurrLang = newCurrLang
-            SaveSetting("DranoNia", "XlJahresplan", "CurrLang", CurrLang)
+            SaveSetting(txtApp, txtSect, "CurrLang", CurrLang)
             GetTitleText()
             Me.Text = " " & txtTitel
         End If
@@ -219,7 +219,7 @@ Public Class ucCommonOptions
         Dim strPath As String
         SendMessage(btnLOGNotepad.Handle, &H8, 0, 0)
         strPath = AppDataPath()
-        Dim strLOGFile As String = strPath & "ErrorLOG.txt"
+        Dim strLOGFile As String = strPath & LOGFile
         ' Dir returns "" for a missing file, so the user is told before Notepad would start.
         If Dir(strLOGFile) = "" Then
             MsgBox(IIf(CurrLang = 0, "LOG-Datei nicht gefunden...", "LOG file not found..."), MsgBoxStyle.Exclamation, txtTitel)
@@ -233,7 +233,7 @@ Public Class ucCommonOptions
         Dim strPath As String
         SendMessage(btnLOGClipboard.Handle, &H8, 0, 0)
         strPath = AppDataPath()
-        Dim strLOGFile As String = strPath & "ErrorLOG.txt"
+        Dim strLOGFile As String = strPath & LOGFile
         If Dir(strLOGFile) = "" Then
             MsgBox(IIf(CurrLang = 0, "LOG-Datei nicht gefunden...", "LOG file not found..."), MsgBoxStyle.Exclamation, txtTitel)
             Exit Sub
@@ -255,7 +255,7 @@ Public Class ucCommonOptions
         On Error Resume Next
         Dim strLOGFile, strMsg As String, strPath As String
         strPath = AppDataPath()
-        strLOGFile = strPath & "ErrorLOG.txt"
+        strLOGFile = strPath & LOGFile
         If Dir(strLOGFile) = "" Then
             Beep()
             MsgBox(IIf(CurrLang = 0, "LOG-Datei nicht gefunden...", "LOG file not found..."), MsgBoxStyle.Exclamation, txtTitel)
@@ -276,7 +276,7 @@ Public Class ucCommonOptions
     Private Sub cbDoProto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDoProto.CheckedChanged
         If Startup Then Exit Sub
 
-        SaveSetting("DranoNia", "XlJahresplan", "DoProto", IIf(Me.cbDoProto.Checked, "1", "0"))
+        SaveSetting(txtApp, txtSect, "DoProto", IIf(Me.cbDoProto.Checked, "1", "0"))
         DoProto = Me.cbDoProto.Checked
 
     End Sub
@@ -342,7 +342,7 @@ Public Class ucCommonOptions
 
         If Startup Then Exit Sub
 
-        SaveSetting("DranoNia", "XlJahresplan", "PaletteMode", shtIndex)
+        SaveSetting(txtApp, txtSect, "PaletteMode", shtIndex)
     End Sub
 
     Private Sub btnPrevPal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevPal.Click
@@ -401,7 +401,7 @@ Public Class ucCommonOptions
             Next
         End If
 
-        SaveSetting("DranoNia", "XlJahresplan", "TaskpanesPalette", CStr(clTaskPal.SelectedIndex))
+        SaveSetting(txtApp, txtSect, "TaskpanesPalette", CStr(clTaskPal.SelectedIndex))
     End Sub
 
     Private Sub btnPrevTaskPal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevTaskPal.Click
@@ -440,8 +440,8 @@ Public Class ucCommonOptions
 
         If Startup Then Exit Sub
 
-        SaveSetting("DranoNia", "XlJahresplan", "Gradient", CStr(Me.clGradients.SelectedIndex))
-        SaveSetting("DranoNia", "XlJahresplan", "GradientAngle", myPanel.StateNormal.ColorAngle)
+        SaveSetting(txtApp, txtSect, "Gradient", CStr(Me.clGradients.SelectedIndex))
+        SaveSetting(txtApp, txtSect, "GradientAngle", myPanel.StateNormal.ColorAngle)
 
         myPanel = Nothing
     End Sub
@@ -459,7 +459,7 @@ Public Class ucCommonOptions
         btnCurrAngle.Text = myPanel.StateNormal.ColorAngle
 
         ' Saved on every click, since clicks only happen after Load.
-        SaveSetting("DranoNia", "XlJahresplan", "GradientAngle", myPanel.StateNormal.ColorAngle)
+        SaveSetting(txtApp, txtSect, "GradientAngle", myPanel.StateNormal.ColorAngle)
 
         myPanel = Nothing
     End Sub
@@ -475,7 +475,7 @@ Public Class ucCommonOptions
         myPanel.Refresh()
         btnCurrAngle.Text = myPanel.StateNormal.ColorAngle
 
-        SaveSetting("DranoNia", "XlJahresplan", "GradientAngle", myPanel.StateNormal.ColorAngle)
+        SaveSetting(txtApp, txtSect, "GradientAngle", myPanel.StateNormal.ColorAngle)
 
         myPanel = Nothing
     End Sub
@@ -491,7 +491,7 @@ Public Class ucCommonOptions
 
         If Startup Then Exit Sub
 
-        SaveSetting("DranoNia", "XlJahresplan", "SelectTextColor", CStr(e.Color.ToArgb))
+        SaveSetting(txtApp, txtSect, "SelectTextColor", CStr(e.Color.ToArgb))
     End Sub
 
     Private Sub cbShowQuickInfos_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbShowQuickInfos.CheckedChanged
@@ -506,6 +506,6 @@ Public Class ucCommonOptions
 
         If Startup Then Exit Sub
 
-        SaveSetting("DranoNia", "XlJahresplan", "ShowQuickInfos", IIf(Me.cbShowQuickInfos.Checked, "1", "0"))
+        SaveSetting(txtApp, txtSect, "ShowQuickInfos", IIf(Me.cbShowQuickInfos.Checked, "1", "0"))
     End Sub
 End Class
