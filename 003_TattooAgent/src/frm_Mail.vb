@@ -22,7 +22,7 @@ Public Class frm_Mail
   ''' <summary>
   ''' Fills frm_Config from Main.sdc, then picks the recipients for the artist chosen in frm_Main.
   ''' </summary>
-  Private Sub frm_Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub frm_Mail_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     'Einlesen der Studio-Daten
     If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\Main.sdc") = True Then
       'Konfigurations-Datei einlesen
@@ -184,14 +184,14 @@ Public Class frm_Mail
       'Verbindungsdaten eintragen
       Dim smtp As New SmtpClient
       With smtp
-        .Host = CStr(frm_Config.txt_SMTP.Text)
+        .Host = frm_Config.txt_SMTP.Text
         ' A non-numeric port line raises here, outside the Try below.
         .Port = CInt(frm_Config.txt_Port.Text)
         ' The configured user and password are used, not the Windows login (which Mono cannot
         ' give: setting UseDefaultCredentials to True throws there).
         .UseDefaultCredentials = False
         .DeliveryMethod = SmtpDeliveryMethod.Network
-        .Credentials = New System.Net.NetworkCredential(CStr(frm_Config.txt_User.Text), CStr(frm_Config.txt_Paßwort.Text))
+        .Credentials = New System.Net.NetworkCredential(frm_Config.txt_User.Text, frm_Config.txt_Paßwort.Text)
       End With
       With mail
         .Subject = "Anfrage vom " & dtp_Mail.Text
@@ -215,7 +215,7 @@ Public Class frm_Mail
         smtp.Send(mail)
         MsgBox("Ihre E-Mail wurde erfolgreich versendet.", MsgBoxStyle.Information, "E-Mail Versand")
       Catch ex As Exception 'smtpserver existiert nicht 
-        MsgBox("Fehler: " & ex.Message.ToString)
+        MsgBox("Fehler: " & ex.Message)
       End Try
       ' Releases the attached file and the connection.
       mail.Dispose()

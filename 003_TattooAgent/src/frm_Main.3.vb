@@ -155,9 +155,8 @@ Partial Public Class frm_Main
             Select Case MsgBox(Msg, MsgBoxStyle.OkCancel + MsgBoxStyle.Information, "Programm Update")
 
                 Case MsgBoxResult.Ok
-                    ' Style 2 starts the updater minimized with focus. The return value is only
-                    ' stored in DBC.
-                    DBC = Shell(My.Application.Info.DirectoryPath & "\Updater.exe /TA10", 2)
+                    ' The return value is only stored in DBC.
+                    DBC = Shell(My.Application.Info.DirectoryPath & "\Updater.exe /TA10", AppWinStyle.MinimizedFocus)
                     End
 
                 Case MsgBoxResult.Cancel

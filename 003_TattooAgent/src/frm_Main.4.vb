@@ -18,22 +18,22 @@ Partial Public Class frm_Main
         Dim objWord As Word.Application = GetObject(, "Word.Application")
         Dim bl_new As Boolean
 
-        ' A failure to start Word jumps to L1, which only reports it, because no instance exists
-        ' to clean up.
-        On Error GoTo L1
+        ' A failure to start Word jumps to ErrorHandler, which only reports it, because no instance
+        ' exists to clean up.
+        On Error GoTo ErrorHandler
         If objWord Is Nothing Then
-            ' Marks that this call started Word, so L0 may quit it later; a Word the user already
-            ' had open is never quit here.
+            ' Marks that this call started Word, so WordBeenden may quit it later; a Word the user
+            ' already had open is never quit here.
             bl_new = True
             objWord = CreateObject("Word.Application")
         End If
 
-        ' From here a failure to open the template jumps to L2, which reports it and then goes to
-        ' L0 so a Word started here does not stay behind hidden.
-        On Error GoTo L2
+        ' From here a failure to open the template jumps to ErrorHandlerDocVorl, which reports it and
+        ' then goes to WordBeenden so a Word started here does not stay behind hidden.
+        On Error GoTo ErrorHandlerDocVorl
 
         'Einwilligung
-        objDoc = objWord.Documents.Add(My.Application.Info.DirectoryPath & "\Einwilligung.dot", False)
+        objDoc = objWord.Documents.Add(My.Application.Info.DirectoryPath & "\" & WordDocVorlage, False)
 
         ' From here errors are no longer caught in this routine and pass to the caller.
         On Error GoTo 0
@@ -127,7 +127,7 @@ Partial Public Class frm_Main
             End If
         End If
 
-L0:
+WordBeenden:
         If Not bl_Word Then
             ' Word is quit only when this call started it and it is not meant to stay open.
             If bl_new Then objWord.Application.Quit()
@@ -136,16 +136,17 @@ L0:
 
         Exit Sub
 
-L1:
-        MsgBox("Es konnte keine Verbindung zu Word hergestellt werden!", 16, "Fehler")
+ErrorHandler:
+        MsgBox("Es konnte keine Verbindung zu Word hergestellt werden!", MsgBoxStyle.Critical, "Fehler")
         Exit Sub
 
-L2:
-        MsgBox("Die Dokumentvorlage 'Einwilligung.dot' konnte nicht geöffnet werden !", 16, "Fehler")
-        ' Word was never made visible, so a Word started here is quit at L0 even with bl_Word set.
+ErrorHandlerDocVorl:
+        MsgBox("Die Dokumentvorlage '" & WordDocVorlage & "' konnte nicht geöffnet werden !", MsgBoxStyle.Critical, "Fehler")
+        ' Word was never made visible, so a Word started here is quit at WordBeenden even with
+        ' bl_Word set.
         bl_Word = False
 
-        GoTo L0
+        GoTo WordBeenden
 
     End Sub
 
@@ -176,7 +177,7 @@ L2:
         If Not exp_Email.IsMatch(str_Email) Then
             ' Chr(13) puts the second sentence on a new line in the message box.
             Msg = "Die angegebene E-Mail Adresse ist nicht korrekt!" & Chr(13) & "Bitte überprüfen Sie diese E-Mail Adresse."
-            MsgBox(Msg, 48, "Fehlermeldung")
+            MsgBox(Msg, MsgBoxStyle.Exclamation, "Fehlermeldung")
         Else
             fn_Check_Mail_2(str_Email)
         End If
@@ -184,19 +185,16 @@ L2:
     End Function
     Private Function fn_Check_Mail_2(ByVal str_Email As String) As Boolean
 
-        Dim exp_Email As System.Text.RegularExpressions.Regex
         ' REGEX um E-Mail Adresse zu prüfen
         Dim patEMAIL As String = "^([\w-]+\.)*?[\w-]+@[\w-]+\.([\w-]+\.)*?[\w]+$"
 
-        With exp_Email
-            ' REGEX anwenden und auf E-Mail Adresse überprüfen
-            If Not System.Text.RegularExpressions.Regex.IsMatch(str_Email, patEMAIL) Then
-                Msg = "Die angegebene E-Mail Adresse ist nicht korrekt!" & Chr(13) & "Bitte überprüfen Sie diese E-Mail Adresse."
-                MsgBox(Msg, 48, "Fehlermeldung")
-            Else
-                MsgBox("Die angegebene E-Mail Adresse ist korrekt!", 64, "Meldung")
-            End If
-        End With
+        ' REGEX anwenden und auf E-Mail Adresse überprüfen
+        If Not System.Text.RegularExpressions.Regex.IsMatch(str_Email, patEMAIL) Then
+            Msg = "Die angegebene E-Mail Adresse ist nicht korrekt!" & Chr(13) & "Bitte überprüfen Sie diese E-Mail Adresse."
+            MsgBox(Msg, MsgBoxStyle.Exclamation, "Fehlermeldung")
+        Else
+            MsgBox("Die angegebene E-Mail Adresse ist korrekt!", MsgBoxStyle.Information, "Meldung")
+        End If
     End Function
 
     ''' <summary>

@@ -11,7 +11,7 @@ Public Class frm_PLZ
     Dim str_Bundesland As String
     Dim o_Item As ListViewItem
 
-    Private Sub frm_Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frm_PLZ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         int_Treffer = 0
         fn_Treffer_Auswerten()
