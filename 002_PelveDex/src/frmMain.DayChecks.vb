@@ -274,14 +274,14 @@ Partial Public Class frmMain
         '-----------------------------------------------------------------------
         If GetApplicationVersion() > 11 And Me.cbGradients.Checked Then
             With rng.Interior
-                .Pattern = 4000
+                .Pattern = xlPatternLinearGradient
                 .Gradient.Degree = GradientDegrees
                 ' Existing stops are cleared first, so repeated calls do not add more colour stops
                 ' to the same range.
                 .Gradient.ColorStops.Clear()
             End With
             With rng.Interior.Gradient.ColorStops.Add(0)
-                .ThemeColor = 1
+                .ThemeColor = xlThemeColorDark1
                 .TintAndShade = 0
             End With
             With rng.Interior.Gradient.ColorStops.Add(1)

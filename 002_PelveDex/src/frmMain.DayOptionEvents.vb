@@ -110,7 +110,7 @@ Partial Public Class frmMain
 
         SaveSetting(txtApp, txtSect, "MonthShort", IIf(cbMonatKurz.Checked, "1", "0"))
         ' A preview redraw is limited to the month headings.
-        If btnPreview.Checked = 1 Then Call FillSheet(eUpdateMode.umMonate)
+        If btnPreview.Checked = ButtonCheckState.Checked Then Call FillSheet(eUpdateMode.umMonate)
     End Sub
 
     Private Sub clBundesland_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clBundesland.SelectedIndexChanged
@@ -145,7 +145,7 @@ Partial Public Class frmMain
 
         SaveSetting(txtApp, txtSect, "DoGradients", IIf(cbGradients.Checked, "1", "0"))
         ' Gradient fills need Excel version 12 or later, so older versions only save the setting.
-        If btnPreview.Checked = 1 And GetApplicationVersion() > 11 Then
+        If btnPreview.Checked = ButtonCheckState.Checked And GetApplicationVersion() > 11 Then
             Call DoEvents()
             Cursor.Current = Cursors.WaitCursor
             Call DoEvents()
@@ -156,13 +156,13 @@ Partial Public Class frmMain
             For Each rng In wsPreview.UsedRange
                 y = 1
                 Do
-                    If rng.Interior.Pattern = 4000 Then
+                    If rng.Interior.Pattern = xlPatternLinearGradient Then
                         ' Cells are matched by the second colour stop holding the saved theme
                         ' index. With gradients on, stop 1 becomes theme colour 1; with them off,
                         ' both stops take the main theme, giving a flat fill.
                         If CObj(rng.Interior).Gradient.ColorStops(2).ThemeColor = CurrSettings.ThemeMainIdx Then
                             If cbGradients.Checked Then
-                                CObj(rng.Interior).Gradient.ColorStops(1).ThemeColor = 1
+                                CObj(rng.Interior).Gradient.ColorStops(1).ThemeColor = xlThemeColorDark1
                                 CObj(rng.Interior).Gradient.ColorStops(2).ThemeColor = ThemeMainIdx
                             Else
                                 CObj(rng.Interior).Gradient.ColorStops(1).ThemeColor = ThemeMainIdx
@@ -270,7 +270,7 @@ Partial Public Class frmMain
         Call UpdateThemeColorControls()
 
         If Startup Then Exit Sub
-        If btnPreview.Checked = 1 Then
+        If btnPreview.Checked = ButtonCheckState.Checked Then
             Call DoEvents()
             Cursor.Current = Cursors.WaitCursor
             Call DoEvents()
@@ -289,15 +289,14 @@ Partial Public Class frmMain
                     End If
 
                     If GetApplicationVersion() > 11 Then
-                        ' 4000 is xlPatternLinearGradient. Interior.Gradient exists only from
-                        ' Excel version 12, hence the version check and the late-bound CObj
-                        ' access.
-                        If rng.Interior.Pattern = 4000 Then
+                        ' Interior.Gradient exists only from Excel version 12, hence the version
+                        ' check and the late-bound CObj access.
+                        If rng.Interior.Pattern = xlPatternLinearGradient Then
                             ' Only gradients whose second stop still carries the old theme index
                             ' are changed; other gradients on the sheet keep their colours.
                             If CObj(rng.Interior).Gradient.ColorStops(2).ThemeColor = CurrSettings.ThemeMainIdx Then
                                 If cbGradients.Checked Then
-                                    CObj(rng.Interior).Gradient.ColorStops(1).ThemeColor = 1
+                                    CObj(rng.Interior).Gradient.ColorStops(1).ThemeColor = xlThemeColorDark1
                                     CObj(rng.Interior).Gradient.ColorStops(2).ThemeColor = ThemeMainIdx
                                 Else
                                     CObj(rng.Interior).Gradient.ColorStops(1).ThemeColor = ThemeMainIdx
