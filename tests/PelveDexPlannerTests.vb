@@ -146,6 +146,9 @@ Public Class PelveDexPlannerTests
         BuildPlan(Sub(frm)
                       UI.MouseClick(frm.obYearOther)
                       frm.clYearOther.SelectedIndex = planYear - Date.Today.Year
+                      ' Another year button and the fourth one again: the year is still the list's.
+                      UI.MouseClick(frm.obYear1)
+                      UI.MouseClick(frm.obYearOther)
                       frm.obVertical.Checked = True
                       frm.cbKWs.Checked = True
                   End Sub,

@@ -48,12 +48,13 @@ Partial Public Class frmMain
     Private Sub obYear1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles obYear1.CheckedChanged, obYear2.CheckedChanged, obYear3.CheckedChanged, obYearOther.CheckedChanged
 		'On Error Resume Next
 		clYearOther.Enabled = sender Is obYearOther
-		Dim str As String = "Jahresplan " & sender.Text
+		' The fourth button has no year in its caption: its year is the one its list shows.
+		Dim strYear As String = IIf(sender Is obYearOther, clYearOther.Text, sender.Text)
+		Dim str As String = "Jahresplan " & strYear
 		txtSheetName.Text = str
 		txtHeading.Text = str
-		' Val reads the leading number of the caption, e.g. "2025" gives 2025; a caption not
-		' starting with digits gives 0.
-		CurrYear = Val(sender.text)
+		' Val reads the leading number of the year's text, e.g. "2025" gives 2025.
+		CurrYear = Val(strYear)
 		' Holidays depend on the year, so the country handler is reused to reload them and the
 		' region list.
 		obGermany_CheckedChanged(obGermany, Nothing)
